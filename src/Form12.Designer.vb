@@ -1,0 +1,272 @@
+Namespace Grid
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Form12
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form12))
+        Dim UltraGridBand1 As Infragistics.Win.UltraWinGrid.UltraGridBand = New Infragistics.Win.UltraWinGrid.UltraGridBand("tbl_thu", -1)
+        Dim UltraGridColumn1 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ma")
+        Dim UltraGridColumn2 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ten")
+        Dim UltraGridColumn3 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ghichu")
+        Dim UltraGridColumn4 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("id")
+        Me.Tbl_testBindingNavigator = New System.Windows.Forms.BindingNavigator(Me.components)
+        Me.BindingNavigatorAddNewItem = New System.Windows.Forms.ToolStripButton()
+        Me.Tbl_testBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.BindingNavigatorCountItem = New System.Windows.Forms.ToolStripLabel()
+        Me.BindingNavigatorDeleteItem = New System.Windows.Forms.ToolStripButton()
+        Me.BindingNavigatorMoveFirstItem = New System.Windows.Forms.ToolStripButton()
+        Me.BindingNavigatorMovePreviousItem = New System.Windows.Forms.ToolStripButton()
+        Me.BindingNavigatorSeparator = New System.Windows.Forms.ToolStripSeparator()
+        Me.BindingNavigatorPositionItem = New System.Windows.Forms.ToolStripTextBox()
+        Me.BindingNavigatorSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.BindingNavigatorMoveNextItem = New System.Windows.Forms.ToolStripButton()
+        Me.BindingNavigatorMoveLastItem = New System.Windows.Forms.ToolStripButton()
+        Me.BindingNavigatorSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.Tbl_testBindingNavigatorSaveItem = New System.Windows.Forms.ToolStripButton()
+        Me.Tbl_testIUltraGrid = New Grid.IUltraGrid()
+        Me.Tbl_thuBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.Test4DataSet = New Grid.test4DataSet()
+        Me.Tbl_testTableAdapter = New Grid.test4DataSetTableAdapters.tbl_testTableAdapter()
+        Me.TableAdapterManager = New Grid.test4DataSetTableAdapters.TableAdapterManager()
+        Me.Tbl_thuTableAdapter = New Grid.test4DataSetTableAdapters.tbl_thuTableAdapter()
+        Me.UltraGridDocumentExporter1 = New Infragistics.Win.UltraWinGrid.DocumentExport.UltraGridDocumentExporter(Me.components)
+        Me.UltraGridExcelExporter1 = New Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter(Me.components)
+        Me.UltraDesktopAlert1 = New Infragistics.Win.Misc.UltraDesktopAlert(Me.components)
+        Me.UltraButton1 = New Infragistics.Win.Misc.UltraButton()
+        CType(Me.Tbl_testBindingNavigator, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Tbl_testBindingNavigator.SuspendLayout()
+        CType(Me.Tbl_testBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Tbl_testIUltraGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Tbl_thuBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.Test4DataSet, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.UltraDesktopAlert1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Tbl_testBindingNavigator
+        '
+        Me.Tbl_testBindingNavigator.AddNewItem = Me.BindingNavigatorAddNewItem
+        Me.Tbl_testBindingNavigator.BindingSource = Me.Tbl_testBindingSource
+        Me.Tbl_testBindingNavigator.CountItem = Me.BindingNavigatorCountItem
+        Me.Tbl_testBindingNavigator.DeleteItem = Me.BindingNavigatorDeleteItem
+        Me.Tbl_testBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.BindingNavigatorAddNewItem, Me.BindingNavigatorDeleteItem, Me.Tbl_testBindingNavigatorSaveItem})
+        Me.Tbl_testBindingNavigator.Location = New System.Drawing.Point(0, 0)
+        Me.Tbl_testBindingNavigator.MoveFirstItem = Me.BindingNavigatorMoveFirstItem
+        Me.Tbl_testBindingNavigator.MoveLastItem = Me.BindingNavigatorMoveLastItem
+        Me.Tbl_testBindingNavigator.MoveNextItem = Me.BindingNavigatorMoveNextItem
+        Me.Tbl_testBindingNavigator.MovePreviousItem = Me.BindingNavigatorMovePreviousItem
+        Me.Tbl_testBindingNavigator.Name = "Tbl_testBindingNavigator"
+        Me.Tbl_testBindingNavigator.PositionItem = Me.BindingNavigatorPositionItem
+        Me.Tbl_testBindingNavigator.Size = New System.Drawing.Size(673, 25)
+        Me.Tbl_testBindingNavigator.TabIndex = 0
+        Me.Tbl_testBindingNavigator.Text = "BindingNavigator1"
+        '
+        'BindingNavigatorAddNewItem
+        '
+        Me.BindingNavigatorAddNewItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.BindingNavigatorAddNewItem.Image = CType(resources.GetObject("BindingNavigatorAddNewItem.Image"), System.Drawing.Image)
+        Me.BindingNavigatorAddNewItem.Name = "BindingNavigatorAddNewItem"
+        Me.BindingNavigatorAddNewItem.RightToLeftAutoMirrorImage = True
+        Me.BindingNavigatorAddNewItem.Size = New System.Drawing.Size(23, 22)
+        Me.BindingNavigatorAddNewItem.Text = "Add new"
+        '
+        'BindingNavigatorCountItem
+        '
+        Me.BindingNavigatorCountItem.Name = "BindingNavigatorCountItem"
+        Me.BindingNavigatorCountItem.Size = New System.Drawing.Size(36, 22)
+        Me.BindingNavigatorCountItem.Text = "of {0}"
+        Me.BindingNavigatorCountItem.ToolTipText = "Total number of items"
+        '
+        'BindingNavigatorDeleteItem
+        '
+        Me.BindingNavigatorDeleteItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.BindingNavigatorDeleteItem.Image = CType(resources.GetObject("BindingNavigatorDeleteItem.Image"), System.Drawing.Image)
+        Me.BindingNavigatorDeleteItem.Name = "BindingNavigatorDeleteItem"
+        Me.BindingNavigatorDeleteItem.RightToLeftAutoMirrorImage = True
+        Me.BindingNavigatorDeleteItem.Size = New System.Drawing.Size(23, 22)
+        Me.BindingNavigatorDeleteItem.Text = "Delete"
+        '
+        'BindingNavigatorMoveFirstItem
+        '
+        Me.BindingNavigatorMoveFirstItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.BindingNavigatorMoveFirstItem.Image = CType(resources.GetObject("BindingNavigatorMoveFirstItem.Image"), System.Drawing.Image)
+        Me.BindingNavigatorMoveFirstItem.Name = "BindingNavigatorMoveFirstItem"
+        Me.BindingNavigatorMoveFirstItem.RightToLeftAutoMirrorImage = True
+        Me.BindingNavigatorMoveFirstItem.Size = New System.Drawing.Size(23, 22)
+        Me.BindingNavigatorMoveFirstItem.Text = "Move first"
+        '
+        'BindingNavigatorMovePreviousItem
+        '
+        Me.BindingNavigatorMovePreviousItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.BindingNavigatorMovePreviousItem.Image = CType(resources.GetObject("BindingNavigatorMovePreviousItem.Image"), System.Drawing.Image)
+        Me.BindingNavigatorMovePreviousItem.Name = "BindingNavigatorMovePreviousItem"
+        Me.BindingNavigatorMovePreviousItem.RightToLeftAutoMirrorImage = True
+        Me.BindingNavigatorMovePreviousItem.Size = New System.Drawing.Size(23, 22)
+        Me.BindingNavigatorMovePreviousItem.Text = "Move previous"
+        '
+        'BindingNavigatorSeparator
+        '
+        Me.BindingNavigatorSeparator.Name = "BindingNavigatorSeparator"
+        Me.BindingNavigatorSeparator.Size = New System.Drawing.Size(6, 25)
+        '
+        'BindingNavigatorPositionItem
+        '
+        Me.BindingNavigatorPositionItem.AccessibleName = "Position"
+        Me.BindingNavigatorPositionItem.AutoSize = False
+        Me.BindingNavigatorPositionItem.Name = "BindingNavigatorPositionItem"
+        Me.BindingNavigatorPositionItem.Size = New System.Drawing.Size(50, 21)
+        Me.BindingNavigatorPositionItem.Text = "0"
+        Me.BindingNavigatorPositionItem.ToolTipText = "Current position"
+        '
+        'BindingNavigatorSeparator1
+        '
+        Me.BindingNavigatorSeparator1.Name = "BindingNavigatorSeparator1"
+        Me.BindingNavigatorSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'BindingNavigatorMoveNextItem
+        '
+        Me.BindingNavigatorMoveNextItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.BindingNavigatorMoveNextItem.Image = CType(resources.GetObject("BindingNavigatorMoveNextItem.Image"), System.Drawing.Image)
+        Me.BindingNavigatorMoveNextItem.Name = "BindingNavigatorMoveNextItem"
+        Me.BindingNavigatorMoveNextItem.RightToLeftAutoMirrorImage = True
+        Me.BindingNavigatorMoveNextItem.Size = New System.Drawing.Size(23, 22)
+        Me.BindingNavigatorMoveNextItem.Text = "Move next"
+        '
+        'BindingNavigatorMoveLastItem
+        '
+        Me.BindingNavigatorMoveLastItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.BindingNavigatorMoveLastItem.Image = CType(resources.GetObject("BindingNavigatorMoveLastItem.Image"), System.Drawing.Image)
+        Me.BindingNavigatorMoveLastItem.Name = "BindingNavigatorMoveLastItem"
+        Me.BindingNavigatorMoveLastItem.RightToLeftAutoMirrorImage = True
+        Me.BindingNavigatorMoveLastItem.Size = New System.Drawing.Size(23, 22)
+        Me.BindingNavigatorMoveLastItem.Text = "Move last"
+        '
+        'BindingNavigatorSeparator2
+        '
+        Me.BindingNavigatorSeparator2.Name = "BindingNavigatorSeparator2"
+        Me.BindingNavigatorSeparator2.Size = New System.Drawing.Size(6, 25)
+        '
+        'Tbl_testBindingNavigatorSaveItem
+        '
+        Me.Tbl_testBindingNavigatorSaveItem.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.Tbl_testBindingNavigatorSaveItem.Image = CType(resources.GetObject("Tbl_testBindingNavigatorSaveItem.Image"), System.Drawing.Image)
+        Me.Tbl_testBindingNavigatorSaveItem.Name = "Tbl_testBindingNavigatorSaveItem"
+        Me.Tbl_testBindingNavigatorSaveItem.Size = New System.Drawing.Size(23, 22)
+        Me.Tbl_testBindingNavigatorSaveItem.Text = "Save Data"
+        '
+        'Tbl_testIUltraGrid
+        '
+        Me.Tbl_testIUltraGrid.DataSource = Me.Tbl_thuBindingSource
+        UltraGridColumn1.Header.VisiblePosition = 0
+        UltraGridColumn2.Header.VisiblePosition = 1
+        UltraGridColumn3.Header.VisiblePosition = 2
+        UltraGridColumn4.Header.VisiblePosition = 3
+        UltraGridBand1.Columns.AddRange(New Object() {UltraGridColumn1, UltraGridColumn2, UltraGridColumn3, UltraGridColumn4})
+        Me.Tbl_testIUltraGrid.DisplayLayout.BandsSerializer.Add(UltraGridBand1)
+        Me.Tbl_testIUltraGrid.Location = New System.Drawing.Point(92, 62)
+        Me.Tbl_testIUltraGrid.Name = "Tbl_testIUltraGrid"
+        Me.Tbl_testIUltraGrid.Size = New System.Drawing.Size(512, 273)
+        Me.Tbl_testIUltraGrid.TabIndex = 1
+        Me.Tbl_testIUltraGrid.Text = "IUltraGrid1"
+        '
+        'Tbl_thuBindingSource
+        '
+        Me.Tbl_thuBindingSource.DataMember = "tbl_thu"
+        Me.Tbl_thuBindingSource.DataSource = Me.Test4DataSet
+        '
+        'Test4DataSet
+        '
+        Me.Test4DataSet.DataSetName = "test4DataSet"
+        Me.Test4DataSet.SchemaSerializationMode = System.Data.SchemaSerializationMode.IncludeSchema
+        '
+        'Tbl_testTableAdapter
+        '
+        Me.Tbl_testTableAdapter.ClearBeforeFill = True
+        '
+        'TableAdapterManager
+        '
+        Me.TableAdapterManager.BackupDataSetBeforeUpdate = False
+        Me.TableAdapterManager.tbl_testTableAdapter = Me.Tbl_testTableAdapter
+        Me.TableAdapterManager.tbl_thuTableAdapter = Nothing
+        Me.TableAdapterManager.UpdateOrder = Grid.test4DataSetTableAdapters.TableAdapterManager.UpdateOrderOption.InsertUpdateDelete
+        '
+        'Tbl_thuTableAdapter
+        '
+        Me.Tbl_thuTableAdapter.ClearBeforeFill = True
+        '
+        'UltraButton1
+        '
+        Me.UltraButton1.Location = New System.Drawing.Point(92, 341)
+        Me.UltraButton1.Name = "UltraButton1"
+        Me.UltraButton1.Size = New System.Drawing.Size(75, 23)
+        Me.UltraButton1.TabIndex = 2
+        Me.UltraButton1.Text = "UltraButton1"
+        '
+        'Form12
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(673, 392)
+        Me.Controls.Add(Me.UltraButton1)
+        Me.Controls.Add(Me.Tbl_testIUltraGrid)
+        Me.Controls.Add(Me.Tbl_testBindingNavigator)
+        Me.Name = "Form12"
+        Me.Text = "Form12"
+        CType(Me.Tbl_testBindingNavigator, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Tbl_testBindingNavigator.ResumeLayout(False)
+        Me.Tbl_testBindingNavigator.PerformLayout()
+        CType(Me.Tbl_testBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Tbl_testIUltraGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Tbl_thuBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.Test4DataSet, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.UltraDesktopAlert1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Test4DataSet As Grid.test4DataSet
+    Friend WithEvents Tbl_testBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Tbl_testTableAdapter As Grid.test4DataSetTableAdapters.tbl_testTableAdapter
+    Friend WithEvents TableAdapterManager As Grid.test4DataSetTableAdapters.TableAdapterManager
+    Friend WithEvents Tbl_testBindingNavigator As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorAddNewItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorCountItem As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents BindingNavigatorDeleteItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveFirstItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMovePreviousItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorPositionItem As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorMoveNextItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveLastItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Tbl_testBindingNavigatorSaveItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Tbl_testIUltraGrid As IUltraGrid
+    Friend WithEvents Tbl_thuBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Tbl_thuTableAdapter As Grid.test4DataSetTableAdapters.tbl_thuTableAdapter
+    Friend WithEvents UltraGridDocumentExporter1 As Infragistics.Win.UltraWinGrid.DocumentExport.UltraGridDocumentExporter
+    Friend WithEvents UltraGridExcelExporter1 As Infragistics.Win.UltraWinGrid.ExcelExport.UltraGridExcelExporter
+    Friend WithEvents UltraDesktopAlert1 As Infragistics.Win.Misc.UltraDesktopAlert
+    Friend WithEvents UltraButton1 As Infragistics.Win.Misc.UltraButton
+End Class
+End Namespace
