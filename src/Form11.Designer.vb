@@ -55,6 +55,11 @@ Partial Class Form11
         Me.Test4DataSet.DataSetName = "test4DataSet"
         Me.Test4DataSet.SchemaSerializationMode = System.Data.SchemaSerializationMode.IncludeSchema
         '
+        'Tbl_testBindingSource
+        '
+        Me.Tbl_testBindingSource.DataMember = "tbl_test"
+        Me.Tbl_testBindingSource.DataSource = Me.Test4DataSet
+        '
         'Tbl_testTableAdapter
         '
         Me.Tbl_testTableAdapter.ClearBeforeFill = True

@@ -5,6 +5,8 @@ Public Class Form15
 
         Me.Tbl_testTableAdapter.Fill(Me.Test4DataSet.tbl_test)
         Me.Tbl_testIUltraGrid.setDoiTuongXuLyDuLieu(Me.Test4DataSet.tbl_test, Me.Tbl_testBindingSource, Me.Tbl_testTableAdapter, Me.Test4DataSet)
+        Me.Tbl_test_logTableAdapter.Fill(Me.Test4DataSet.tbl_test_log)
+        Me.Tbl_test_logIUltraGrid1.setDoiTuongXuLyDuLieu(Me.Test4DataSet.tbl_test_log, Me.Tbl_test_logBindingSource1, Me.Tbl_test_logTableAdapter, Me.Test4DataSet)
         Me.Tbl_testIUltraGrid.setChoPhepMenuStrip()
         Me.Tbl_test_logIUltraGrid1.setChoPhepMenuStrip()
         Me.Tbl_test_logIUltraGrid1.setChoPhepThemDong()

@@ -119,6 +119,16 @@ Partial Class Form7
         Me.Test4DataSet.DataSetName = "test4DataSet"
         Me.Test4DataSet.SchemaSerializationMode = System.Data.SchemaSerializationMode.IncludeSchema
         '
+        'Tbl_testBindingSource
+        '
+        Me.Tbl_testBindingSource.DataMember = "tbl_test"
+        Me.Tbl_testBindingSource.DataSource = Me.Test4DataSet
+        '
+        'Tbl_thuBindingSource1
+        '
+        Me.Tbl_thuBindingSource1.DataMember = "tbl_thu"
+        Me.Tbl_thuBindingSource1.DataSource = Me.Test4DataSet
+        '
         'UltraComboEditor1
         '
         DropDownEditorButton5.Control = Me.Tbl_testIUltraGrid1

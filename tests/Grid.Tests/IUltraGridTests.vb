@@ -1,0 +1,194 @@
+Imports System.Reflection
+Imports Infragistics.Win.UltraWinGrid
+Namespace Grid.Tests
+''' <summary>
+''' IUltraGrid's jobs on the forms that join it (Form3, Form5), with the SQL Server stand-in behind the adapters. Keys go
+''' through the grid's own OnKeyDown/OnKeyPress, as a keyboard's do; message boxes are answered by MessageBoxAnswer.
+''' </summary>
+Public Class IUltraGridTests
+    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+    Private Shared Sub Type(ByVal c As Control, ByVal text As String)
+        For Each ch As Char In text
+            Key(c, If(ch < "~"c AndAlso Char.IsLetterOrDigit(ch), CType(AscW(Char.ToUpperInvariant(ch)), Keys), Keys.None))
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(ch)})
+        Next
+    End Sub
+    Private Shared Function Find(Of T As Control)(ByVal f As Form, ByVal name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+    Private Shared Function Show(ByVal f As Form) As IUltraGrid
+        f.Show()
+        Application.DoEvents()
+        Return Find(Of IUltraGrid)(f, "Tbl_testIUltraGrid")
+    End Function
+    ''' <summary>A new tbl_thu row (the ma drop-down's list) with a fresh code.</summary>
+    Private Shared Function NewThu() As String
+        Dim ma As String = "t" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim ds As New test4DataSet
+        ds.tbl_thu.Rows.Add(ma, "tên " & ma, Nothing)
+        Call New test4DataSetTableAdapters.tbl_thuTableAdapter().Update(ds.tbl_thu)
+        Return ma
+    End Function
+    ''' <summary>tbl_test rows written straight to the database, one per ten.</summary>
+    Private Shared Sub NewTests(ByVal ma As String, ByVal ParamArray tens As String())
+        Dim ds As New test4DataSet
+        For Each ten As String In tens
+            ds.tbl_test.Rows.Add(ma, ten, New Date(2012, 12, 12), Nothing)
+        Next
+        Call New test4DataSetTableAdapters.tbl_testTableAdapter().Update(ds.tbl_test)
+    End Sub
+    Private Shared Function DbTest(ByVal ma As String) As DataRow
+        Dim ds As New test4DataSet
+        Call New test4DataSetTableAdapters.tbl_testTableAdapter().Fill(ds.tbl_test)
+        Return ds.tbl_test.Select("ma = '" & ma & "'").FirstOrDefault()
+    End Function
+
+    <Fact>
+    Public Sub Form3TakesATypedRowSavesFiltersAndDeletesIt()
+        Dim ma As String = NewThu()
+        Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
+            Dim g As IUltraGrid = Show(f)
+            Assert.True(g.getTaoMoi())
+            Assert.Equal("ma", g.ActiveCell.Column.Key)
+            Type(g, ma) : Key(g, Keys.Enter)
+            Type(g, "dòng " & ma) : Key(g, Keys.Enter)
+            Type(g, "12/12/2012") : Key(g, Keys.Enter)
+            Type(g, "gc") : Key(g, Keys.Enter)
+            Assert.True(g.getLuu())
+            Dim saved As DataRow = DbTest(ma)
+            Assert.Equal({"dòng " & ma, "gc"}, {saved("ten"), saved("ghichu")})
+            Assert.Equal(New Date(2012, 12, 12), saved("ngay"))
+
+            Find(Of TextBox)(f, "Filter_ten").Text = "dòng " & ma
+            Dim shown As UltraGridRow = g.Rows.Cast(Of UltraGridRow).Single(Function(r) Not r.IsFilteredOut)
+            Assert.Equal(ma, shown.Cells("ma").Value)
+
+            g.getSua()
+            g.ActiveRow = shown
+            Assert.True(g.getXoa())
+            Assert.Null(DbTest(ma))
+            Assert.Contains("Bạn có muốn xóa dòng này không ?", answer.Texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Form5NewRowTakesDefaultsPickFillsColumnsSavesAtOnceAndJumpsToNextGrid()
+        Dim ma As String = NewThu()
+        Using f As New Form5, answer As New MessageBoxAnswer(DialogResult.Yes)
+            Dim g As IUltraGrid = Show(f)
+            Dim g1 As IUltraGrid = Find(Of IUltraGrid)(f, "IUltraGrid1")
+            g.getTaoMoi()
+            Assert.Equal(New Date(2012, 12, 12), g.ActiveRow.Cells("ngay").Value)
+            Type(g, ma) : Key(g, Keys.Down) : Key(g, Keys.Enter)
+            Assert.Equal("ten", g.ActiveCell.Column.Key)
+            Assert.Equal("tên " & ma, DbTest(ma)("ten"))
+            Key(g, Keys.Enter) : Key(g, Keys.Enter)
+            Type(g, "gc") : Key(g, Keys.Enter)
+            Application.DoEvents()
+            Assert.Equal("gc", DbTest(ma)("ghichu"))
+            Assert.Same(g1.Rows(g1.Rows.Count - 1), g1.ActiveRow)
+            Assert.True(g1.ActiveCell.IsInEditMode)
+            Assert.Empty(answer.Texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveWithoutChangesSaysSoAndRefreshReadsNewRows()
+        Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
+            Dim g As IUltraGrid = Show(f)
+            Assert.False(g.getLuu())
+            Assert.Equal({"Chưa có thông tin để 'Lưu'!!!"}, answer.Texts)
+            Dim ma As String = NewThu()
+            NewTests(ma, "r")
+            Assert.True(g.getRefresh())
+            Assert.Contains(g.Rows.Cast(Of UltraGridRow), Function(r) ma.Equals(r.Cells("ma").Value))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeletesTheSelectedRows()
+        Dim ma As String = NewThu()
+        NewTests(ma, "a", "b", "c")
+        Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
+            Dim g As IUltraGrid = Show(f)
+            Dim view As DataGridView = g.Controls.OfType(Of DataGridView).Single()
+            For Each r As DataGridViewRow In view.Rows
+                Dim row As UltraGridRow = CType(r.Tag, UltraGridRow)
+                r.Selected = row.Index >= 0 AndAlso ma.Equals(row.Cells("ma").Value) AndAlso row.Cells("ten").Text <> "c"
+            Next
+            Assert.Equal(2, g.Selected.Rows.Count)
+            Assert.True(g.getXoa())
+            Assert.Equal({"Bạn có muốn xóa những dòng này không ?"}, answer.Texts)
+            Assert.Equal("c", DbTest(ma)("ten"))
+            Assert.Equal(1, g.Rows.Cast(Of UltraGridRow).Count(Function(r) ma.Equals(r.Cells("ma").Value)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RefusesEmptyDuplicateAndUnlistedValues()
+        Dim ma As String = NewThu()
+        NewTests(ma, "trùng " & ma)
+        Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
+            Dim g As IUltraGrid = Show(f)
+            Dim old As DataRowView = g.Rows.Cast(Of UltraGridRow).Single(Function(r) ma.Equals(r.Cells("ma").Value)).ListObject
+            Assert.Equal("Ô dữ liệu bị lỗi", old.Row.GetColumnError("ghichu"))
+            g.setThemCotUnique("ten")
+            g.getTaoMoi()
+            Type(g, "zzz" & ma) : Key(g, Keys.Enter)
+            Assert.Equal("ma", g.ActiveCell.Column.Key)
+            Assert.True(g.ActiveCell.IsInEditMode)
+            g.ActiveCell.EditorResolved.SelectionStart = 0
+            g.ActiveCell.EditorResolved.SelectionLength = g.ActiveCell.EditorResolved.TextLength
+            Type(g, ma) : Key(g, Keys.Enter)
+            Type(g, "trùng " & ma) : Key(g, Keys.Enter)
+            Assert.Equal("ten", g.ActiveCell.Column.Key)
+            Type(g, "khác " & ma) : Key(g, Keys.Enter)
+            Type(g, "12/12/2012") : Key(g, Keys.Enter)
+            Key(g, Keys.Enter)
+            Assert.Equal("ghichu", g.ActiveCell.Column.Key)
+            Assert.Equal({"'ma' không đúng , bạn phải chọn giá trị khác !!!", "'ten' đã tồn tại , bạn phải chọn giá trị khác !!!", "'ghichu' không thể rỗng !!!"}, answer.Texts)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FilterRowHidesOtherRowsAndDatatableTakesOnlyShownOnes()
+        Dim ma As String = NewThu()
+        NewTests(ma, "lọc " & ma & " 1", "lọc " & ma & " 2")
+        Using f As New Form3
+            Dim g As IUltraGrid = Show(f)
+            Find(Of TextBox)(f, "Filter_ten").Text = "LỌC " & ma
+            Assert.Equal(2, g.Rows.Cast(Of UltraGridRow).Count(Function(r) Not r.IsFilteredOut))
+            Assert.True(g.Rows.Count > 2)
+            Dim dt As DataTable = g.getDatatableTuIUltraGrid()
+            Assert.Equal({"lọc " & ma & " 1", "lọc " & ma & " 2"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("ten")).OrderBy(Function(t) t))
+            Find(Of TextBox)(f, "Filter_ten").Text = ""
+            Assert.DoesNotContain(g.Rows.Cast(Of UltraGridRow), Function(r) r.IsFilteredOut)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadonlyGridTakesNoEditsAddsOrDeletes()
+        Dim ma As String = NewThu()
+        NewTests(ma, "khóa")
+        Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
+            Dim g As IUltraGrid = Show(f)
+            Dim row As UltraGridRow = g.Rows.Cast(Of UltraGridRow).First(Function(r) ma.Equals(r.Cells("ma").Value))
+            Dim count As Integer = g.Rows.Count
+            g.setReadonly(True)
+            g.ActiveCell = row.Cells("ten")
+            Type(g, "x") : Key(g, Keys.Enter)
+            Assert.Equal("khóa", row.Cells("ten").Value)
+            Assert.Throws(Of InvalidOperationException)(Sub() g.DisplayLayout.Bands(0).AddNew())
+            Assert.False(row.Delete())
+            Assert.Equal(count, g.Rows.Count)
+            Assert.Empty(answer.Texts)
+            g.setReadonly(False)
+            g.ActiveCell = row.Cells("ten")
+            Type(g, "mở") : Key(g, Keys.Enter)
+            Assert.Equal("mở", row.Cells("ten").Value)
+        End Using
+    End Sub
+End Class
+End Namespace
