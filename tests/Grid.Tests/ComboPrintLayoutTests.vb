@@ -53,7 +53,7 @@ Public Class ComboPrintLayoutTests
 
     ''' <summary>
     ''' setThemUltraGrid makes the grid the drop-down of the editor's left button: a click shows the hidden grid
-    ''' under the editor, and the grid's getThoat (CloseEditorButtonDropDowns) hides it again.
+    ''' under the editor, and the grid's getThoat (CloseEditorButtonDropDowns) puts it back hidden on its form.
     ''' </summary>
     <Fact>
     Public Sub ComboEditorButtonDropsDownItsGrid()
@@ -70,6 +70,7 @@ Public Class ComboPrintLayoutTests
             Assert.True(grid.FindForm().Top >= editor.PointToScreen(Point.Empty).Y + editor.Height)
             grid.getThoat()
             Assert.False(grid.Visible)
+            Assert.Same(f, grid.Parent)
         End Using
     End Sub
 
@@ -105,6 +106,27 @@ Public Class ComboPrintLayoutTests
         Finally
             IO.File.Delete("C:\test1.xml")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The row count every IUltraGrid adds and setSummaries' sum show under the grid and follow its rows; setGroupBy
+    ''' orders the rows by the column, setClearGroupBy brings back the list's order.
+    ''' </summary>
+    <Fact>
+    Public Sub SummariesFollowTheRowsAndGroupBySortsThem()
+        Dim t As DataTable = ThuTable(3)
+        Using grid As New IUltraGrid With {.DataSource = New BindingSource With {.DataSource = t}}
+            grid.setGiaoDienVua()
+            grid.setSummaries("Tổng", "ID")
+            Dim footer As Label = grid.Controls.OfType(Of Label).Single()
+            Assert.Equal("Số dòng = 3    Tổng = 6", footer.Text)
+            t.Rows.Add("c4", "Cherry4", "x", 4)
+            Assert.Equal("Số dòng = 4    Tổng = 10", footer.Text)
+            grid.setGroupBy("ten")
+            Assert.Equal({"Apple1", "Apple3", "Berry2", "Cherry4"}, grid.Rows.Cast(Of UltraGridRow).Select(Function(r) r.Cells("ten").Text).ToArray())
+            grid.setClearGroupBy()
+            Assert.Equal({"Apple1", "Berry2", "Apple3", "Cherry4"}, grid.Rows.Cast(Of UltraGridRow).Select(Function(r) r.Cells("ten").Text).ToArray())
+        End Using
     End Sub
 
     ''' <summary>

@@ -1,5 +1,7 @@
 Imports System.Reflection
 Imports Infragistics.Win.UltraWinGrid
+' The tests show forms and answer message boxes through Application.OpenForms: test classes must not run at the same time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 Namespace Grid.Tests
 ''' <summary>
 ''' IUltraGrid's jobs on the forms that join it (Form3, Form5), with the SQL Server stand-in behind the adapters. Keys go
@@ -45,6 +47,7 @@ Public Class IUltraGridTests
         Return ds.tbl_test.Select("ma = '" & ma & "'").FirstOrDefault()
     End Function
 
+    ''' <summary>Form3 from the start: a new row typed with the keyboard is saved, found with the filter row and deleted, each in the database.</summary>
     <Fact>
     Public Sub Form3TakesATypedRowSavesFiltersAndDeletesIt()
         Dim ma As String = NewThu()
@@ -73,6 +76,7 @@ Public Class IUltraGridTests
         End Using
     End Sub
 
+    ''' <summary>Form5: setMacDinh's default, a drop-down pick copying the Hashtable's columns, setCapNhatDuLieuTucThoi's save on leaving a cell, and the jump to the next grid at ghichu.</summary>
     <Fact>
     Public Sub Form5NewRowTakesDefaultsPickFillsColumnsSavesAtOnceAndJumpsToNextGrid()
         Dim ma As String = NewThu()
@@ -94,6 +98,7 @@ Public Class IUltraGridTests
         End Using
     End Sub
 
+    ''' <summary>getLuu's "nothing to save" branch, and getRefresh reading rows written meanwhile.</summary>
     <Fact>
     Public Sub SaveWithoutChangesSaysSoAndRefreshReadsNewRows()
         Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
@@ -107,6 +112,7 @@ Public Class IUltraGridTests
         End Using
     End Sub
 
+    ''' <summary>getXoa on rows the user selected deletes exactly those, after the customized several-rows prompt.</summary>
     <Fact>
     Public Sub DeletesTheSelectedRows()
         Dim ma As String = NewThu()
@@ -126,6 +132,7 @@ Public Class IUltraGridTests
         End Using
     End Sub
 
+    ''' <summary>The cell checks: InitializeRow marks an empty setCotBatLoi column, and leaving a cell is refused for a code not in the drop-down, a duplicate setThemCotUnique value and an empty setCotBatLoi column.</summary>
     <Fact>
     Public Sub RefusesEmptyDuplicateAndUnlistedValues()
         Dim ma As String = NewThu()
@@ -152,15 +159,16 @@ Public Class IUltraGridTests
         End Using
     End Sub
 
+    ''' <summary>Typing in the filter row filters as the user types (others stay in Rows, IsFilteredOut), and getDatatableTuIUltraGrid copies only the shown rows.</summary>
     <Fact>
     Public Sub FilterRowHidesOtherRowsAndDatatableTakesOnlyShownOnes()
         Dim ma As String = NewThu()
-        NewTests(ma, "lọc " & ma & " 1", "lọc " & ma & " 2")
+        NewTests(ma, "lọc " & ma & " 1", "lọc " & ma & " 2", "khác " & ma)
         Using f As New Form3
             Dim g As IUltraGrid = Show(f)
             Find(Of TextBox)(f, "Filter_ten").Text = "LỌC " & ma
             Assert.Equal(2, g.Rows.Cast(Of UltraGridRow).Count(Function(r) Not r.IsFilteredOut))
-            Assert.True(g.Rows.Count > 2)
+            Assert.True(g.Rows.Cast(Of UltraGridRow).Single(Function(r) ("khác " & ma).Equals(r.Cells("ten").Value)).IsFilteredOut)
             Dim dt As DataTable = g.getDatatableTuIUltraGrid()
             Assert.Equal({"lọc " & ma & " 1", "lọc " & ma & " 2"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("ten")).OrderBy(Function(t) t))
             Find(Of TextBox)(f, "Filter_ten").Text = ""
@@ -168,6 +176,7 @@ Public Class IUltraGridTests
         End Using
     End Sub
 
+    ''' <summary>setReadonly(True) blocks typing, adding and deleting; setReadonly(False) lets typing through again.</summary>
     <Fact>
     Public Sub ReadonlyGridTakesNoEditsAddsOrDeletes()
         Dim ma As String = NewThu()

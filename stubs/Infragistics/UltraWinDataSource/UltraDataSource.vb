@@ -55,7 +55,7 @@ Namespace Infragistics.Win.UltraWinDataSource
     End Class
 
     Public Class UltraDataColumn
-        Public ReadOnly Property Key As String
+        Friend ReadOnly Property Key As String
         Public Sub New(ByVal key As String)
             Me.Key = key
         End Sub

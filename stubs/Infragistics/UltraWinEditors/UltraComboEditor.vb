@@ -87,32 +87,46 @@ Namespace Infragistics.Win.UltraWinEditors
 
     Public Class DropDownEditorButton
         Private popup As Form
-        Private dropSize As Size
+        Private home As System.Windows.Forms.Control
+        Private homeIndex As Integer
+        Private homeBounds As Rectangle
+        Private homeVisible As Boolean
 
         Public Property Appearance As Appearance
         Public Property Control As System.Windows.Forms.Control
         Public Property PreferredDropDownSize As Size
 
-        ' Shows Control in a borderless window under the editor; a second click closes it.
+        ' Moves Control into a borderless window under the editor; a second click closes it.
         Friend Sub Toggle(ByVal owner As System.Windows.Forms.Control)
             If popup IsNot Nothing AndAlso popup.Visible Then
                 CloseUp()
                 Return
             End If
             If Control Is Nothing Then Return
-            If popup Is Nothing Then
-                dropSize = New Size(If(PreferredDropDownSize.Width > 0, PreferredDropDownSize.Width, Math.Max(owner.Width, Control.Width)),
-                                    If(PreferredDropDownSize.Height > 0, PreferredDropDownSize.Height, Control.Height))
-                popup = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual}
-                popup.Controls.Add(Control)
-                Control.Dock = DockStyle.Fill
-            End If
+            If popup Is Nothing Then popup = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual}
+            home = Control.Parent
+            If home IsNot Nothing Then homeIndex = home.Controls.GetChildIndex(Control)
+            homeBounds = Control.Bounds
+            homeVisible = Control.Visible
+            popup.Bounds = New Rectangle(owner.PointToScreen(New Point(0, owner.Height)),
+                New Size(If(PreferredDropDownSize.Width > 0, PreferredDropDownSize.Width, Math.Max(owner.Width, homeBounds.Width)),
+                         If(PreferredDropDownSize.Height > 0, PreferredDropDownSize.Height, homeBounds.Height)))
+            popup.Controls.Add(Control)
+            Control.Bounds = popup.ClientRectangle
             Control.Visible = True
-            popup.Bounds = New Rectangle(owner.PointToScreen(New Point(0, owner.Height)), dropSize)
             popup.Show(owner.FindForm())
         End Sub
+
+        ' Hides the window and puts Control back where it was.
         Friend Sub CloseUp()
-            If popup IsNot Nothing Then popup.Hide()
+            If popup Is Nothing OrElse Not popup.Visible Then Return
+            popup.Hide()
+            If home IsNot Nothing Then
+                home.Controls.Add(Control)
+                home.Controls.SetChildIndex(Control, homeIndex)
+            End If
+            Control.Bounds = homeBounds
+            Control.Visible = homeVisible
         End Sub
     End Class
 End Namespace

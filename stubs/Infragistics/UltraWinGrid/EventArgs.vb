@@ -62,6 +62,23 @@ Namespace Infragistics.Win.UltraWinGrid
         End Property
     End Class
 
+    ''' <summary>The grid's key-to-action table; a mapping added later takes precedence, and adding while enumerating is allowed.</summary>
+    Public Class GridKeyActionMappingsCollection
+        Implements IEnumerable
+        Friend ReadOnly Items As New List(Of GridKeyActionMapping)
+        Public Sub Add(ByVal mapping As GridKeyActionMapping)
+            Items.Add(mapping)
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Items.Count
+            End Get
+        End Property
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Items.ToArray().GetEnumerator()
+        End Function
+    End Class
+
     Public Class GridKeyActionMapping
         Public ReadOnly Property KeyCode As Keys
         Public ReadOnly Property ActionCode As UltraGridAction

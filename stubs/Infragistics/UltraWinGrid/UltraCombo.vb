@@ -29,6 +29,7 @@ Namespace Infragistics.Win.UltraWinGrid
             AddHandler _textbox.TextChanged, Sub(s, e) OnTextChanged(e)
             AddHandler _textbox.Click, Sub(s, e) OnClick(e)
             AddHandler _textbox.LostFocus, Sub(s, e) BeginInvoke(New MethodInvoker(AddressOf CloseIfFocusLeft))
+            AddHandler View.SelectionChanged, Sub(s, e) If ActiveRowF Is Nothing AndAlso View.SelectedCells.Count > 0 Then View.ClearSelection()
             AddHandler _button.Click, Sub(s, e)
                                           ToggleDropdown()
                                           _textbox.Focus()

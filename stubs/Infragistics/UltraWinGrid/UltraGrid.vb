@@ -78,7 +78,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
         ''' <summary>The key-to-action table the grid's keyboard handling uses.</summary>
-        Public ReadOnly Property KeyActionMappings As List(Of GridKeyActionMapping)
+        Public ReadOnly Property KeyActionMappings As GridKeyActionMappingsCollection
             Get
                 Return KeyMappings
             End Get

@@ -45,7 +45,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Friend ListDropDown As UltraDropDownBase
         ''' <summary>For a drop-down: the grid whose edited cell shows this control's rows as its list.</summary>
         Friend ListOwner As UltraGridBase
-        Friend ReadOnly KeyMappings As New List(Of GridKeyActionMapping)
+        Friend ReadOnly KeyMappings As New GridKeyActionMappingsCollection
 
         Protected Sub New()
             _layout = New UltraGridLayout(Me)
@@ -149,8 +149,8 @@ Namespace Infragistics.Win.UltraWinGrid
                     _layout.Band0.BuildColumns(ListBindingHelper.GetListItemProperties(CM.List))
                     SyncRows(True)
                 Case ListChangedType.ItemChanged
-                    If e.NewIndex >= 0 AndAlso e.NewIndex < _rows.Count AndAlso _rows.Count = CM.List.Count AndAlso RowKey(CM.List(e.NewIndex)) Is RowKey(_rows(e.NewIndex).ListObjectF) Then
-                        Dim r As UltraGridRow = _rows(e.NewIndex)
+                    If e.NewIndex >= 0 AndAlso e.NewIndex < _rows.Count AndAlso _rows.Count = CM.List.Count AndAlso RowKey(CM.List(e.NewIndex)) Is RowKey(_rows.Items(e.NewIndex).ListObjectF) Then
+                        Dim r As UltraGridRow = _rows.Items(e.NewIndex)
                         r.ListObjectF = CM.List(e.NewIndex)
                         If r.InitDone Then FireInitializeRow(r, True)
                         View.RefreshRow(r)
@@ -657,7 +657,9 @@ Namespace Infragistics.Win.UltraWinGrid
             dd.ActiveRowF = dd.FindRowByValue(EditCell.Value)
             If IsHandleCreated AndAlso Visible Then
                 If _popup Is Nothing Then _popup = New ListPopup
+                Dim focus As Boolean = ContainsFocus
                 _popup.ShowList(dd, Editor)
+                If focus Then FocusEditor()
             End If
         End Sub
 
@@ -667,8 +669,17 @@ Namespace Infragistics.Win.UltraWinGrid
             If dd Is Nothing Then Return
             ListDropDown = Nothing
             dd.ListOwner = Nothing
+            Dim focus As Boolean = _popup IsNot Nothing AndAlso _popup.ContainsFocus
             If _popup IsNot Nothing Then _popup.HideList(dd)
+            If focus Then FocusEditor()
             If raise AndAlso EditCell IsNot Nothing Then Fire(GridEvent.AfterCellListCloseUp, New CellEventArgs(EditCell))
+        End Sub
+
+        ''' <summary>Gives the keyboard back to the grid (the editor while a cell is edited) after the list had it.</summary>
+        Private Sub FocusEditor()
+            Dim f As Form = FindForm()
+            If f IsNot Nothing AndAlso Form.ActiveForm IsNot f Then f.Activate()
+            If EditCell IsNot Nothing AndAlso Editor.Visible Then Editor.Focus() Else View.Focus()
         End Sub
 
         ''' <summary>A row picked from the open list: the cell gets its ValueMember and shows its DisplayMember.</summary>
@@ -835,7 +846,8 @@ Namespace Infragistics.Win.UltraWinGrid
             End If
             Dim state As UltraGridState = If(EditCell IsNot Nothing, UltraGridState.InEdit, UltraGridState.None) Or If(ListDropDown IsNot Nothing, UltraGridState.IsDroppedDown, UltraGridState.None)
             Dim special As SpecialKeys = If(e.Shift, SpecialKeys.Shift, SpecialKeys.None) Or If(e.Control, SpecialKeys.Ctrl, SpecialKeys.None) Or If(e.Alt, SpecialKeys.Alt, SpecialKeys.None)
-            For Each m As GridKeyActionMapping In KeyMappings.ToArray()
+            For i As Integer = KeyMappings.Items.Count - 1 To 0 Step -1
+                Dim m As GridKeyActionMapping = KeyMappings.Items(i)
                 If m.KeyCode = e.KeyCode AndAlso (state And m.StateRequired) = m.StateRequired AndAlso (state And m.StateDisallowed) = 0 AndAlso
                    (special And m.SpecialKeysRequired) = m.SpecialKeysRequired AndAlso (special And m.SpecialKeysDisallowed) = 0 Then
                     DoAction(m.ActionCode)

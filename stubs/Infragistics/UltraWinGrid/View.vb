@@ -40,6 +40,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     Columns.Add(dc)
                 Next
                 ColumnHeadersVisible = _owner.DisplayLayout.Band0.ColHeadersVisible
+                AutoSizeColumnsMode = If(_owner.DisplayLayout.AutoFitStyle = AutoFitStyle.ResizeAllColumns, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
                 If cols.Count > 0 Then
                     For Each r As UltraGridRow In _owner.Rows.Items
                         If Not r.FilteredOut Then AddRow(r)
@@ -200,13 +201,16 @@ Namespace Infragistics.Win.UltraWinGrid
         Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
             Return EditBox.NavKey(keyData) OrElse MyBase.IsInputKey(keyData)
         End Function
-        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
-            _owner.ChildKeyDown(e)
-            e.Handled = True
-        End Sub
-        Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
-            _owner.ChildKeyPress(e)
-        End Sub
+        ''' <summary>Every key the view gets goes to the grid's KeyDown/KeyPress and key actions, never to the view's own handling.</summary>
+        Protected Overrides Function ProcessKeyEventArgs(ByRef m As Message) As Boolean
+            Select Case m.Msg
+                Case &H100, &H104
+                    _owner.ChildKeyDown(New KeyEventArgs(CType(m.WParam.ToInt32(), Keys) Or ModifierKeys))
+                Case &H102, &H106
+                    _owner.ChildKeyPress(New KeyPressEventArgs(ChrW(m.WParam.ToInt32())))
+            End Select
+            Return True
+        End Function
     End Class
 
     ''' <summary>The text box a cell is edited in; its keys go through the grid's KeyDown/KeyPress first.</summary>
