@@ -5,25 +5,43 @@ Imports Infragistics.Win.UltraWinGrid
 Namespace Grid.Tests
 ''' <summary>
 ''' IUltraGrid's jobs on the forms that join it (Form3, Form5), with the SQL Server stand-in behind the adapters. Keys go
-''' through the grid's own OnKeyDown/OnKeyPress, as a keyboard's do; message boxes are answered by MessageBoxAnswer.
+''' to the focused control as a keyboard's do; message boxes are answered by MessageBoxAnswer.
 ''' </summary>
 Public Class IUltraGridTests
-    Private Shared Sub Key(ByVal c As Control, ByVal k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+    ''' <summary>Keys as the keyboard sends them: to the focused control (or the form's active one, which a window manager
+    ''' refocuses after a message box), through the form's key preview.</summary>
+    Private Shared Sub Send(ByVal f As Form, ByVal msg As Integer, ByVal w As Integer)
+        Dim c As Control = If(All(f).FirstOrDefault(Function(x) x.Focused), f.ActiveControl)
+        Dim m As Message = Message.Create(c.Handle, msg, New IntPtr(w), IntPtr.Zero)
+        If Not c.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {m})
+        Application.DoEvents()
     End Sub
-    Private Shared Sub Type(ByVal c As Control, ByVal text As String)
+    Private Shared Sub Key(ByVal f As Form, ByVal k As Keys)
+        Send(f, &H100, k)
+    End Sub
+    Private Shared Sub Type(ByVal f As Form, ByVal text As String)
         For Each ch As Char In text
-            Key(c, If(ch < "~"c AndAlso Char.IsLetterOrDigit(ch), CType(AscW(Char.ToUpperInvariant(ch)), Keys), Keys.None))
-            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(ch)})
+            If ch < "~"c AndAlso Char.IsLetterOrDigit(ch) Then Key(f, CType(AscW(Char.ToUpperInvariant(ch)), Keys))
+            Send(f, &H102, AscW(ch))
         Next
     End Sub
+    Private Shared Iterator Function All(ByVal c As Control) As IEnumerable(Of Control)
+        For Each x As Control In c.Controls
+            Yield x
+            For Each y As Control In All(x)
+                Yield y
+            Next
+        Next
+    End Function
     Private Shared Function Find(Of T As Control)(ByVal f As Form, ByVal name As String) As T
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
     Private Shared Function Show(ByVal f As Form) As IUltraGrid
         f.Show()
         Application.DoEvents()
-        Return Find(Of IUltraGrid)(f, "Tbl_testIUltraGrid")
+        Dim g As IUltraGrid = Find(Of IUltraGrid)(f, "Tbl_testIUltraGrid")
+        g.Focus()
+        Return g
     End Function
     ''' <summary>A new tbl_thu row (the ma drop-down's list) with a fresh code.</summary>
     Private Shared Function NewThu() As String
@@ -55,10 +73,10 @@ Public Class IUltraGridTests
             Dim g As IUltraGrid = Show(f)
             Assert.True(g.getTaoMoi())
             Assert.Equal("ma", g.ActiveCell.Column.Key)
-            Type(g, ma) : Key(g, Keys.Enter)
-            Type(g, "dòng " & ma) : Key(g, Keys.Enter)
-            Type(g, "12/12/2012") : Key(g, Keys.Enter)
-            Type(g, "gc") : Key(g, Keys.Enter)
+            Type(f, ma) : Key(f, Keys.Enter)
+            Type(f, "dòng " & ma) : Key(f, Keys.Enter)
+            Type(f, "12/12/2012") : Key(f, Keys.Enter)
+            Type(f, "gc") : Key(f, Keys.Enter)
             Assert.True(g.getLuu())
             Dim saved As DataRow = DbTest(ma)
             Assert.Equal({"dòng " & ma, "gc"}, {saved("ten"), saved("ghichu")})
@@ -85,11 +103,11 @@ Public Class IUltraGridTests
             Dim g1 As IUltraGrid = Find(Of IUltraGrid)(f, "IUltraGrid1")
             g.getTaoMoi()
             Assert.Equal(New Date(2012, 12, 12), g.ActiveRow.Cells("ngay").Value)
-            Type(g, ma) : Key(g, Keys.Down) : Key(g, Keys.Enter)
+            Type(f, ma) : Key(f, Keys.Down) : Key(f, Keys.Enter)
             Assert.Equal("ten", g.ActiveCell.Column.Key)
             Assert.Equal("tên " & ma, DbTest(ma)("ten"))
-            Key(g, Keys.Enter) : Key(g, Keys.Enter)
-            Type(g, "gc") : Key(g, Keys.Enter)
+            Key(f, Keys.Enter) : Key(f, Keys.Enter)
+            Type(f, "gc") : Key(f, Keys.Enter)
             Application.DoEvents()
             Assert.Equal("gc", DbTest(ma)("ghichu"))
             Assert.Same(g1.Rows(g1.Rows.Count - 1), g1.ActiveRow)
@@ -143,17 +161,17 @@ Public Class IUltraGridTests
             Assert.Equal("Ô dữ liệu bị lỗi", old.Row.GetColumnError("ghichu"))
             g.setThemCotUnique("ten")
             g.getTaoMoi()
-            Type(g, "zzz" & ma) : Key(g, Keys.Enter)
+            Type(f, "zzz" & ma) : Key(f, Keys.Enter)
             Assert.Equal("ma", g.ActiveCell.Column.Key)
             Assert.True(g.ActiveCell.IsInEditMode)
             g.ActiveCell.EditorResolved.SelectionStart = 0
             g.ActiveCell.EditorResolved.SelectionLength = g.ActiveCell.EditorResolved.TextLength
-            Type(g, ma) : Key(g, Keys.Enter)
-            Type(g, "trùng " & ma) : Key(g, Keys.Enter)
+            Type(f, ma) : Key(f, Keys.Enter)
+            Type(f, "trùng " & ma) : Key(f, Keys.Enter)
             Assert.Equal("ten", g.ActiveCell.Column.Key)
-            Type(g, "khác " & ma) : Key(g, Keys.Enter)
-            Type(g, "12/12/2012") : Key(g, Keys.Enter)
-            Key(g, Keys.Enter)
+            Type(f, "khác " & ma) : Key(f, Keys.Enter)
+            Type(f, "12/12/2012") : Key(f, Keys.Enter)
+            Key(f, Keys.Enter)
             Assert.Equal("ghichu", g.ActiveCell.Column.Key)
             Assert.Equal({"'ma' không đúng , bạn phải chọn giá trị khác !!!", "'ten' đã tồn tại , bạn phải chọn giá trị khác !!!", "'ghichu' không thể rỗng !!!"}, answer.Texts)
         End Using
@@ -187,7 +205,7 @@ Public Class IUltraGridTests
             Dim count As Integer = g.Rows.Count
             g.setReadonly(True)
             g.ActiveCell = row.Cells("ten")
-            Type(g, "x") : Key(g, Keys.Enter)
+            Type(f, "x") : Key(f, Keys.Enter)
             Assert.Equal("khóa", row.Cells("ten").Value)
             Assert.Throws(Of InvalidOperationException)(Sub() g.DisplayLayout.Bands(0).AddNew())
             Assert.False(row.Delete())
@@ -195,7 +213,7 @@ Public Class IUltraGridTests
             Assert.Empty(answer.Texts)
             g.setReadonly(False)
             g.ActiveCell = row.Cells("ten")
-            Type(g, "mở") : Key(g, Keys.Enter)
+            Type(f, "mở") : Key(f, Keys.Enter)
             Assert.Equal("mở", row.Cells("ten").Value)
         End Using
     End Sub

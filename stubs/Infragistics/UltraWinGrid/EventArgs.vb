@@ -16,10 +16,8 @@ Namespace Infragistics.Win.UltraWinGrid
     End Class
     Public Class InitializeRowEventArgs
         Inherits RowEventArgs
-        Public ReadOnly Property ReInitialize As Boolean
-        Public Sub New(ByVal row As UltraGridRow, ByVal reInitialize As Boolean)
+        Public Sub New(ByVal row As UltraGridRow)
             MyBase.New(row)
-            Me.ReInitialize = reInitialize
         End Sub
     End Class
     Public Class CancelableCellEventArgs
@@ -40,10 +38,6 @@ Namespace Infragistics.Win.UltraWinGrid
     End Class
     Public Class InitializeLayoutEventArgs
         Inherits EventArgs
-        Public ReadOnly Property Layout As UltraGridLayout
-        Public Sub New(ByVal layout As UltraGridLayout)
-            Me.Layout = layout
-        End Sub
     End Class
 
     Public Delegate Sub CellEventHandler(ByVal sender As Object, ByVal e As CellEventArgs)
@@ -69,11 +63,6 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Sub Add(ByVal mapping As GridKeyActionMapping)
             Items.Add(mapping)
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Items.ToArray().GetEnumerator()
         End Function

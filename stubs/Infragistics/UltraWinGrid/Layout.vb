@@ -64,8 +64,8 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Property BorderStyle As UIElementBorderStyle
     End Class
 
+    ''' <summary>The layout's bands; the program's data is flat, so band 0 is the only one.</summary>
     Public Class BandsCollection
-        Implements IEnumerable
         Private ReadOnly _items As New List(Of UltraGridBand)
         Friend Sub New(ByVal band0 As UltraGridBand)
             _items.Add(band0)
@@ -75,14 +75,6 @@ Namespace Infragistics.Win.UltraWinGrid
                 Return _items(index)
             End Get
         End Property
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _items.Count
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return _items.GetEnumerator()
-        End Function
     End Class
 
     ''' <summary>Takes the designer's bands; their columns' settings are merged by key into band 0's columns.</summary>

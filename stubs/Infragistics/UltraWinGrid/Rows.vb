@@ -236,11 +236,6 @@ Namespace Infragistics.Win.UltraWinGrid
                 Return _grid.SelectedRowList().Count
             End Get
         End Property
-        Default Public ReadOnly Property Item(ByVal index As Integer) As UltraGridRow
-            Get
-                Return _grid.SelectedRowList()(index)
-            End Get
-        End Property
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return _grid.SelectedRowList().GetEnumerator()
         End Function

@@ -152,7 +152,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     If e.NewIndex >= 0 AndAlso e.NewIndex < _rows.Count AndAlso _rows.Count = CM.List.Count AndAlso RowKey(CM.List(e.NewIndex)) Is RowKey(_rows.Items(e.NewIndex).ListObjectF) Then
                         Dim r As UltraGridRow = _rows.Items(e.NewIndex)
                         r.ListObjectF = CM.List(e.NewIndex)
-                        If r.InitDone Then FireInitializeRow(r, True)
+                        If r.InitDone Then FireInitializeRow(r)
                         View.RefreshRow(r)
                     Else
                         SyncRows(False)
@@ -229,15 +229,15 @@ Namespace Infragistics.Win.UltraWinGrid
         Friend Sub EnsureInit(ByVal r As UltraGridRow)
             If r Is Nothing OrElse Not r.InitPending OrElse _initializing Then Return
             r.InitPending = False
-            FireInitializeRow(r, r.InitDone)
+            FireInitializeRow(r)
             r.InitDone = True
         End Sub
 
-        Private Sub FireInitializeRow(ByVal r As UltraGridRow, ByVal reinit As Boolean)
+        Private Sub FireInitializeRow(ByVal r As UltraGridRow)
             If _initializing OrElse Not TypeOf r.ListObjectF Is DataRowView Then Return
             _initializing = True
             Try
-                Fire(GridEvent.InitializeRow, New InitializeRowEventArgs(r, reinit))
+                Fire(GridEvent.InitializeRow, New InitializeRowEventArgs(r))
             Finally
                 _initializing = False
             End Try
@@ -258,11 +258,18 @@ Namespace Infragistics.Win.UltraWinGrid
             Return Convert.ChangeType(value, u, Globalization.CultureInfo.CurrentCulture)
         End Function
 
-        Friend Sub WriteCell(ByVal cell As UltraGridCell, ByVal value As Object)
+        ''' <summary>Writes the bound field; a value set by code on the edited cell also replaces the editor's text.</summary>
+        Friend Sub WriteCell(ByVal cell As UltraGridCell, ByVal value As Object, Optional ByVal fromEditor As Boolean = False)
             Dim lo As Object = cell.Row.ListObjectF
             If lo Is Nothing OrElse cell.Column.Descriptor Is Nothing Then Throw New InvalidOperationException("The cell is not bound to a data row.")
             If UpdateModeF = UpdateMode.OnUpdate AndAlso TypeOf lo Is IEditableObject Then CType(lo, IEditableObject).BeginEdit()
             cell.Column.Descriptor.SetValue(lo, value)
+            If cell Is EditCell AndAlso Not fromEditor Then
+                _suppressChange = True
+                Editor.Text = DisplayText(cell)
+                Editor.SelectAll()
+                _suppressChange = False
+            End If
             View.RefreshRow(cell.Row)
             RowsChanged()
         End Sub
@@ -462,7 +469,7 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Private Function TryWrite(ByVal c As UltraGridCell, ByVal v As Object, ByVal quiet As Boolean) As Boolean
             Try
-                WriteCell(c, v)
+                WriteCell(c, v, True)
                 Return True
             Catch ex As Exception
                 If Not quiet Then ShowError("DataErrorCellUpdateUnableToUpdateValue", "Unable to update the data value: " & ex.Message)
@@ -523,7 +530,7 @@ Namespace Infragistics.Win.UltraWinGrid
             If EditCell IsNot Nothing Then
                 Try
                     Dim v As Object = ParseText(EditCell, Editor.Text)
-                    If Not Object.Equals(v, EditCell.Value) Then WriteCell(EditCell, v)
+                    If Not Object.Equals(v, EditCell.Value) Then WriteCell(EditCell, v, True)
                 Catch ex As Exception
                     ' text that does not convert yet stays in the editor only
                 End Try
@@ -804,6 +811,18 @@ Namespace Infragistics.Win.UltraWinGrid
         Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
             Return EditBox.NavKey(keyData) OrElse MyBase.IsInputKey(keyData)
         End Function
+
+        ''' <summary>The grid's context menu opens on its rows too.</summary>
+        Protected Overrides Sub OnContextMenuStripChanged(ByVal e As EventArgs)
+            MyBase.OnContextMenuStripChanged(e)
+            View.ContextMenuStrip = ContextMenuStrip
+        End Sub
+
+        ''' <summary>Focus moving to another control of the form ends the cell's edit mode.</summary>
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            MyBase.OnLeave(e)
+            If EditCell IsNot Nothing Then ExitEdit(False)
+        End Sub
 
         ''' <summary>The grid's KeyDown is raised first (also while a cell is edited); unless a handler sets Handled, the key's mapped action runs.</summary>
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
