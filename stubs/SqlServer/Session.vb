@@ -27,6 +27,8 @@ Public Class Session
     Private Shared ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
     Private Shared ReadOnly Literals As New Regex("'(?:[^']|'')*'?|--[^\r\n]*|/\*[\s\S]*?\*/")
     Private conn As SqliteConnection, noCount As Boolean, inTran As Boolean
+    ' SCOPE_IDENTITY(): the identity value of this connection's last INSERT.
+    Private scopeIdentity As Object = DBNull.Value
 
     ' Opens dataDir/db.db; a missing file is made by running schemaDir/db.sql through Execute.
     Public Sub Use(db As String)
@@ -57,6 +59,7 @@ Public Class Session
         Using cmd As New SqliteCommand("PRAGMA busy_timeout=30000", conn)
             cmd.ExecuteNonQuery()
         End Using
+        Exec("CREATE TABLE IF NOT EXISTS __identity (tbl TEXT PRIMARY KEY, col TEXT, seq INTEGER)")
     End Sub
 
     Public Sub Close()
@@ -103,11 +106,13 @@ Public Class Session
         Dim identity As Match = Nothing
         If kw = "CREATE" Then
             stmt = Regex.Replace(stmt, "\b(NON)?CLUSTERED\b", "", RegexOptions.IgnoreCase)
-            ' IDENTITY column: SQLite fills it from the rowid by a trigger, so the declared type stays as written.
+            ' IDENTITY column: a trigger fills it from the table's counter in __identity, so the declared type stays
+            ' as written and a value is never given twice.
             identity = Regex.Match(stmt, "([\w\[\]]+)\s+\w+(?:\s*\([\d\s,]*\))?(\s+IDENTITY\s*(?:\(\s*\d+\s*,\s*\d+\s*\))?(?:\s+NOT\s+NULL)?)", RegexOptions.IgnoreCase)
             If identity.Success Then stmt = stmt.Remove(identity.Groups(2).Index, identity.Groups(2).Length)
         End If
         Using cmd As New SqliteCommand(stmt, conn)
+            If stmt.Contains("@__identity") Then cmd.Parameters.AddWithValue("@__identity", scopeIdentity)
             If params IsNot Nothing Then
                 For Each p In params
                     cmd.Parameters.AddWithValue(p.Key, ToSqlite(p.Value))
@@ -141,12 +146,27 @@ Public Class Session
             End Using
         End Using
         If identity IsNot Nothing AndAlso identity.Success Then
-            Dim table = Regex.Match(stmt, "^\s*CREATE\s+TABLE\s+([^\s(]+)", RegexOptions.IgnoreCase).Groups(1).Value
-            Dim col = identity.Groups(1).Value
-            Exec($"CREATE TRIGGER [{table.Trim("["c, "]"c)}_identity] AFTER INSERT ON {table} FOR EACH ROW WHEN new.{col} IS NULL " &
-                $"BEGIN UPDATE {table} SET {col} = new.rowid WHERE rowid = new.rowid; END")
+            Dim table = Regex.Match(stmt, "^\s*CREATE\s+TABLE\s+([^\s(]+)", RegexOptions.IgnoreCase).Groups(1).Value.Trim("["c, "]"c)
+            Dim col = identity.Groups(1).Value.Trim("["c, "]"c)
+            Scalar("INSERT INTO __identity VALUES (@p0, @p1, 0)", table, col)
+            Exec($"CREATE TRIGGER [{table}_identity] AFTER INSERT ON [{table}] FOR EACH ROW WHEN new.[{col}] IS NULL " &
+                $"BEGIN UPDATE __identity SET seq = seq + 1 WHERE tbl = '{table}'; " &
+                $"UPDATE [{table}] SET [{col}] = (SELECT seq FROM __identity WHERE tbl = '{table}') WHERE rowid = new.rowid; END")
+        ElseIf kw = "INSERT" Then
+            Dim table = Regex.Match(stmt, "^\s*INSERT\s+INTO\s+([^\s(]+)", RegexOptions.IgnoreCase).Groups(1).Value.Trim("["c, "]"c)
+            Dim col = Scalar("SELECT col FROM __identity WHERE tbl = @p0 COLLATE NOCASE", table)
+            If col IsNot Nothing Then scopeIdentity = Scalar($"SELECT [{col}] FROM [{table}] WHERE rowid = last_insert_rowid()")
         End If
     End Sub
+
+    Private Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Using cmd As New SqliteCommand(sql, conn)
+            For k = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & k, values(k))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
 
     Private Sub Exec(sql As String)
         Using cmd As New SqliteCommand(sql, conn)
@@ -182,7 +202,7 @@ Public Class Session
 
     Private Shared Function FixCode(code As String) As String
         code = Regex.Replace(code, "(\[dbo\]|\bdbo)\s*\.\s*", "", RegexOptions.IgnoreCase)
-        Return Regex.Replace(code, "\bSCOPE_IDENTITY\s*\(\s*\)|@@IDENTITY\b", "last_insert_rowid()", RegexOptions.IgnoreCase)
+        Return Regex.Replace(code, "\bSCOPE_IDENTITY\s*\(\s*\)|@@IDENTITY\b", "@__identity", RegexOptions.IgnoreCase)
     End Function
 
     ' The SQL Server type of a result column: from its declared type, or for an expression from its values.

@@ -68,6 +68,13 @@ Public Class SqlServerTests
             Assert.Equal(2, a.Update(t))
             Assert.NotEqual(first("id"), second("id"))
             Assert.Equal(second("ma"), Sql(conn, "SELECT ma FROM tbl_test WHERE id = @p0", second("id")))
+            ' As on SQL Server, the identity of a deleted last row is not given again.
+            Dim last As Decimal = second("id")
+            second.Delete()
+            a.Update(t)
+            Dim third = t.Rows.Add(Unique(), "c", Day, DBNull.Value)
+            a.Update(t)
+            Assert.True(third("id") > last)
         End Using
     End Sub
 
