@@ -217,5 +217,21 @@ Public Class IUltraGridTests
             Assert.Equal("mở", row.Cells("ten").Value)
         End Using
     End Sub
+
+    ''' <summary>Form6: a row added with the navigator becomes the active row, and keys then typed into the grid (Shift first) fill it.</summary>
+    <Fact>
+    Public Sub NavigatorNewRowTakesTheTypedKeys()
+        Dim ma As String = "n" & NewThu()
+        Using f As New Form6
+            f.Show()
+            Application.DoEvents()
+            Dim g As IUltraGrid = f.Tbl_thuIUltraGrid
+            g.Focus()
+            f.BindingNavigatorAddNewItem.PerformClick()
+            Key(f, Keys.ShiftKey) : Type(f, ma) : Key(f, Keys.Tab)
+            Assert.Same(g.Rows(g.Rows.Count - 1), g.ActiveRow)
+            Assert.Equal({ma, "ten"}, {g.ActiveRow.Cells("ma").Value, g.ActiveCell.Column.Key})
+        End Using
+    End Sub
 End Class
 End Namespace

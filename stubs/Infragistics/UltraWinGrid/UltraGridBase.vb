@@ -159,6 +159,13 @@ Namespace Infragistics.Win.UltraWinGrid
                     End If
                 Case Else
                     SyncRows(e.ListChangedType = ListChangedType.Reset)
+                    ' a row added through the BindingSource (navigator) becomes the current row, as AddNew does on .NET (Mono's keeps the position);
+                    ' the edited cell is committed and typing then starts in the new row's first cell
+                    Dim drv As DataRowView = If(e.ListChangedType = ListChangedType.ItemAdded AndAlso e.NewIndex < CM.List.Count, TryCast(CM.List(e.NewIndex), DataRowView), Nothing)
+                    If FollowsPosition AndAlso drv IsNot Nothing AndAlso drv.IsNew AndAlso CM.Position <> e.NewIndex Then
+                        ActivateCell(Nothing)
+                        CM.Position = e.NewIndex
+                    End If
             End Select
         End Sub
 
@@ -414,6 +421,7 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim cur As UltraGridCell = ActiveCellF
             If cur Is Nothing Then
                 Dim r As UltraGridRow = If(ActiveRowF IsNot Nothing AndAlso ActiveRowF.IndexF >= 0, ActiveRowF, rows.FirstOrDefault())
+                If r Is Nothing AndAlso ShowTemplate Then r = TemplateRow
                 Return r IsNot Nothing AndAlso ActivateCell(r.Cells.CellFor(cols(0)))
             End If
             Dim ci As Integer = Math.Max(0, cols.IndexOf(cur.Column))
@@ -818,14 +826,22 @@ Namespace Infragistics.Win.UltraWinGrid
             View.ContextMenuStrip = ContextMenuStrip
         End Sub
 
-        ''' <summary>Focus moving to another control of the form ends the cell's edit mode.</summary>
+        ''' <summary>Focus moving to another control of the form ends the cell's edit mode and, unless UpdateMode is OnUpdate, commits the active row.</summary>
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             MyBase.OnLeave(e)
-            If EditCell IsNot Nothing Then ExitEdit(False)
+            If EditCell IsNot Nothing AndAlso Not ExitEdit(False) Then Return
+            If UpdateModeF = UpdateMode.OnUpdate OrElse ActiveRowF Is Nothing Then Return
+            Try
+                EndRowEdit(ActiveRowF)
+            Catch ex As Exception
+                ShowError("DataErrorRowUpdateUnableToUpdateRow", "Unable to update the row: " & ex.Message)
+            End Try
         End Sub
 
-        ''' <summary>The grid's KeyDown is raised first (also while a cell is edited); unless a handler sets Handled, the key's mapped action runs.</summary>
+        ''' <summary>The grid's KeyDown is raised first (also while a cell is edited); unless a handler sets Handled, the key's mapped action runs.
+        ''' A key reaching a grid with no active cell first activates the active row's first cell (the add-row's on an empty grid).</summary>
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            If ActiveCellF Is Nothing AndAlso FollowsPosition Then MoveCell(0, 0)
             MyBase.OnKeyDown(e)
             If Not e.Handled Then e.Handled = DefaultKeyDown(e)
         End Sub
@@ -901,6 +917,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 ListOwner.PickListRow(cell.Row, True)
                 Return
             End If
+            If Not ContainsFocus Then View.Focus() ' the click takes the keyboard to this grid
             If ActivateCell(cell) AndAlso ActiveCellF Is cell Then EnterEdit(False)
             View.ShowCurrent()
         End Sub
