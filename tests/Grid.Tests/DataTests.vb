@@ -95,10 +95,6 @@ Public Class DataTests
         Return New test4DataSetTableAdapters.TableAdapterManager With {.tbl_testTableAdapter = New test4DataSetTableAdapters.tbl_testTableAdapter, .tbl_thuTableAdapter = New test4DataSetTableAdapters.tbl_thuTableAdapter}
     End Function
 
-    Private Shared Function NewMa() As String
-        Return Guid.NewGuid.ToString("N").Substring(0, 12)
-    End Function
-
     Private Shared Function Refill(ByVal adapter As Object, ByVal dt As DataTable, ByVal ma As String) As DataRow
         adapter.Fill(dt)
         Dim rows As DataRow() = dt.Select("ma = '" & ma & "'")

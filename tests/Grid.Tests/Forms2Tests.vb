@@ -6,26 +6,6 @@ Namespace Grid.Tests
 ''' opens it, with the SQL Server stand-in behind it; what reaches the database is read back through an adapter.
 ''' </summary>
 Public Class Forms2Tests
-    Private Shared Function NewMa() As String
-        Return "f" & Guid.NewGuid().ToString("N").Substring(0, 8)
-    End Function
-    Private Shared Sub AddThu(ByVal ma As String, ByVal ten As String)
-        Dim ds As New test4DataSet
-        ds.tbl_thu.Rows.Add(ma, ten, Nothing)
-        Call New tbl_thuTableAdapter().Update(ds.tbl_thu)
-    End Sub
-    Private Shared Sub AddTest(ByVal ma As String, ByVal ten As String)
-        Dim ds As New test4DataSet
-        ds.tbl_test.Rows.Add(ma, ten, New Date(2012, 12, 12), Nothing)
-        Call New tbl_testTableAdapter().Update(ds.tbl_test)
-    End Sub
-    ''' <summary>The rows of table t (tbl_thu, tbl_test or tbl_test_log) holding ma, refilled from the database.</summary>
-    Private Shared Function Db(ByVal t As String, ByVal ma As String) As DataRow()
-        Dim ds As New test4DataSet
-        Dim ad As Object = If(t = "tbl_thu", New tbl_thuTableAdapter, If(t = "tbl_test", CObj(New tbl_testTableAdapter), New tbl_test_logTableAdapter))
-        ad.Fill(ds.Tables(t))
-        Return ds.Tables(t).Select("ma = '" & ma & "'")
-    End Function
     Private Shared Function Shown(ByVal g As UltraGridBase, ByVal ma As String) As UltraGridRow
         Return g.Rows.Cast(Of UltraGridRow).FirstOrDefault(Function(r) ma.Equals(r.Cells("ma").Value))
     End Function
@@ -48,7 +28,7 @@ Public Class Forms2Tests
     Public Sub Form14And17ShowTestRowsAndThePickedMaBringsItsTen()
         Dim ma As String = NewMa(), other As String = NewMa()
         AddThu(ma, "tên " & ma) : AddThu(other, "khác")
-        AddTest(other, "x")
+        AddTests(other, "x")
         For Each name As String In {"Form14", "Form17"}
             Using f As Form14 = CType(MoForm(name), Form14)
                 Dim g As IUltraGrid = f.Tbl_testIUltraGrid
@@ -80,7 +60,7 @@ Public Class Forms2Tests
     <Fact>
     Public Sub Form19DeletesAndSavesThuRowsThroughItsMenuWithGhichuFromTest()
         Dim ma As String = NewMa(), old As String = NewMa()
-        AddTest(ma, "t") : AddThu(old, "cũ")
+        AddTests(ma, "t") : AddThu(old, "cũ")
         Using answer As New MessageBoxAnswer(DialogResult.Yes), f As Form19 = CType(MoForm("Form19"), Form19)
             Dim g As IUltraGrid = f.Tbl_thuIUltraGrid
             g.ActiveRow = Shown(g, old)
@@ -159,7 +139,7 @@ Public Class Forms2Tests
     <Fact>
     Public Sub Form24ShowsThuRowsWhoseMaListIsTestsMa()
         Dim ma As String = NewMa(), thu As String = NewMa()
-        AddTest(ma, "t") : AddThu(thu, "th")
+        AddTests(ma, "t") : AddThu(thu, "th")
         Using answer As New MessageBoxAnswer(DialogResult.OK), f As Form24 = CType(MoForm("Form24"), Form24)
             Dim g As IUltraGrid = f.Tbl_thuIUltraGrid
             Dim row As UltraGridRow = Shown(g, thu)

@@ -6,27 +6,6 @@ Namespace Grid.Tests
 ''' one opening of the form reach the database and show in the next, where they are deleted.
 ''' </summary>
 Public Class FormsTests
-    Private Shared Function NewMa() As String
-        Return "f" & Guid.NewGuid().ToString("N").Substring(0, 8)
-    End Function
-    ''' <summary>A tbl_thu row (the ma drop-downs' list) with a fresh code.</summary>
-    Private Shared Function NewThu() As String
-        Dim ma As String = NewMa(), ds As New test4DataSet
-        ds.tbl_thu.Rows.Add(ma, "tên " & ma, "gc " & ma)
-        Call New tbl_thuTableAdapter().Update(ds.tbl_thu)
-        Return ma
-    End Function
-    Private Shared Sub NewTest(ByVal ma As String)
-        Dim ds As New test4DataSet
-        ds.tbl_test.Rows.Add(ma, "x", New Date(2012, 12, 12), Nothing)
-        Call New tbl_testTableAdapter().Update(ds.tbl_test)
-    End Sub
-    ''' <summary>The database's rows of tbl_test or tbl_thu with this ma, read through a fresh adapter.</summary>
-    Private Shared Function Db(ByVal ma As String, Optional ByVal bang As String = "tbl_test") As DataRow()
-        Dim ds As New test4DataSet
-        If bang = "tbl_thu" Then Call New tbl_thuTableAdapter().Fill(ds.tbl_thu) Else Call New tbl_testTableAdapter().Fill(ds.tbl_test)
-        Return ds.Tables(bang).Select("ma = '" & ma & "'")
-    End Function
     Private Shared Function RowOf(ByVal g As UltraGrid, ByVal value As String, Optional ByVal col As String = "ma") As UltraGridRow
         Return g.Rows.Cast(Of UltraGridRow).Single(Function(r) value.Equals(r.Cells(col).Value))
     End Function
@@ -54,7 +33,7 @@ Public Class FormsTests
                 nav.Items(luu).PerformClick()
                 Assert.Empty(mb.Texts)
             End Using
-            Assert.Equal(2 - lan, Db(ma, bang).Length)
+            Assert.Equal(2 - lan, Db(bang, ma).Length)
         Next
     End Sub
 
@@ -65,19 +44,19 @@ Public Class FormsTests
             f.UltraButton2.PerformClick()
             TypeRow(f.Tbl_testIUltraGrid, ma, "a " & ma, "12/12/2012", "gc")
             Key(f, Keys.Control Or Keys.S)
-            Assert.Single(Db(ma))
+            Assert.Single(Db("tbl_test", ma))
             Key(f, Keys.Control Or Keys.N)
             TypeRow(f.Tbl_testIUltraGrid, ma, "b " & ma, "12/12/2012", "gc")
             f.UltraButton1.PerformClick()
-            Assert.Equal({"a " & ma, "b " & ma}, Db(ma).Select(Function(r) r("ten")).OrderBy(Function(t) t))
+            Assert.Equal({"a " & ma, "b " & ma}, Db("tbl_test", ma).Select(Function(r) r("ten")).OrderBy(Function(t) t))
         End Using
         Using f As Form3 = MoForm("Form3"), mb As New MessageBoxAnswer(DialogResult.Yes)
             f.Tbl_testIUltraGrid.ActiveRow = RowOf(f.Tbl_testIUltraGrid, "a " & ma, "ten")
             Key(f, Keys.Control Or Keys.D)
-            Assert.Equal({"b " & ma}, Db(ma).Select(Function(r) r("ten")))
+            Assert.Equal({"b " & ma}, Db("tbl_test", ma).Select(Function(r) r("ten")))
             f.Tbl_testIUltraGrid.ActiveRow = RowOf(f.Tbl_testIUltraGrid, "b " & ma, "ten")
             f.UltraButton3.PerformClick()
-            Assert.Empty(Db(ma))
+            Assert.Empty(Db("tbl_test", ma))
             Assert.Equal(Enumerable.Repeat("Bạn có muốn xóa dòng này không ?", 2), mb.Texts)
         End Using
     End Sub
@@ -90,15 +69,15 @@ Public Class FormsTests
     <Fact>
     Public Sub Form5SavesAnEditOnLeavingTheCellDeletesAndGivesANewRowTheDefaultDate()
         Dim ma As String = NewThu()
-        NewTest(ma)
+        AddTests(ma, "x")
         Using f As Form5 = MoForm("Form5"), mb As New MessageBoxAnswer(DialogResult.Yes)
             Dim g As IUltraGrid = f.Tbl_testIUltraGrid
             g.ActiveCell = RowOf(g, ma).Cells("ten")
             TypeText(g, "y") : Key(g, Keys.Enter)
-            Assert.Equal("y", Db(ma)(0)("ten"))
+            Assert.Equal("y", Db("tbl_test", ma)(0)("ten"))
             g.ActiveRow = RowOf(g, ma)
             f.UltraButton2.PerformClick()
-            Assert.Empty(Db(ma))
+            Assert.Empty(Db("tbl_test", ma))
             f.UltraButton1.PerformClick()
             Assert.Equal(New Date(2012, 12, 12), g.ActiveRow.Cells("ngay").Value)
             Assert.Equal({"Bạn có muốn xóa dòng này không ?"}, mb.Texts)
@@ -113,16 +92,16 @@ Public Class FormsTests
     <Fact>
     Public Sub Form7ListsTbl_thuSavesAnEditAtOnceAndDeletesTheCurrentRow()
         Dim ma As String = NewThu()
-        NewTest(ma)
+        AddTests(ma, "x")
         Using f As Form7 = MoForm("Form7"), mb As New MessageBoxAnswer(DialogResult.Yes)
             Assert.Contains(f.Tbl_thuIUltraDropDown.Rows.Cast(Of UltraGridRow), Function(r) ma.Equals(r.Cells("ma").Value))
             Dim g As IUltraGrid = f.Tbl_testIUltraGrid
             g.ActiveCell = RowOf(g, ma).Cells("ghichu")
             TypeText(g, "gc") : Key(g, Keys.Enter)
-            Assert.Equal("gc", Db(ma)(0)("ghichu"))
+            Assert.Equal("gc", Db("tbl_test", ma)(0)("ghichu"))
             g.ActiveRow = RowOf(g, ma)
             f.Tbl_testIUltraGrid1.ContextMenuStrip.Items("Xoa").PerformClick()
-            Assert.Empty(Db(ma))
+            Assert.Empty(Db("tbl_test", ma))
             Assert.Equal({"Bạn có muốn xóa dòng này không ?"}, mb.Texts)
         End Using
     End Sub
@@ -137,12 +116,12 @@ Public Class FormsTests
             Key(g, Keys.Enter)
             TypeRow(g, "12/12/2012")
             f.UltraButton3.PerformClick()
-            Assert.Equal({"tên " & ma, "gc " & ma}, {Db(ma)(0)("ten"), Db(ma)(0)("ghichu")})
+            Assert.Equal({"tên " & ma, "gc " & ma}, {Db("tbl_test", ma)(0)("ten"), Db("tbl_test", ma)(0)("ghichu")})
         End Using
         Using f As Form8 = MoForm("Form8"), mb As New MessageBoxAnswer(DialogResult.Yes)
             f.Tbl_testIUltraGrid.ActiveRow = RowOf(f.Tbl_testIUltraGrid, ma)
             f.UltraButton2.PerformClick()
-            Assert.Empty(Db(ma))
+            Assert.Empty(Db("tbl_test", ma))
         End Using
     End Sub
 
@@ -159,7 +138,7 @@ Public Class FormsTests
             g.ContextMenuStrip.Items("TaoMoi").PerformClick()
             TypeRow(g, ma, "tên " & ma, "gc")
             f.UltraButton1.PerformClick()
-            Assert.Single(Db(ma, "tbl_thu"))
+            Assert.Single(Db("tbl_thu", ma))
             Find(Of TextBox)(f, "Filter_ma").Text = ma
             Assert.Equal(ma, g.Rows.Cast(Of UltraGridRow).Single(Function(r) Not r.IsFilteredOut).Cells("ma").Value)
         End Using

@@ -33,36 +33,12 @@ Public Class IUltraGridTests
             Next
         Next
     End Function
-    Private Shared Function Find(Of T As Control)(ByVal f As Form, ByVal name As String) As T
-        Return CType(f.Controls.Find(name, True)(0), T)
-    End Function
     Private Shared Function Show(ByVal f As Form) As IUltraGrid
         f.Show()
         Application.DoEvents()
         Dim g As IUltraGrid = Find(Of IUltraGrid)(f, "Tbl_testIUltraGrid")
         g.Focus()
         Return g
-    End Function
-    ''' <summary>A new tbl_thu row (the ma drop-down's list) with a fresh code.</summary>
-    Private Shared Function NewThu() As String
-        Dim ma As String = "t" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Dim ds As New test4DataSet
-        ds.tbl_thu.Rows.Add(ma, "tên " & ma, Nothing)
-        Call New test4DataSetTableAdapters.tbl_thuTableAdapter().Update(ds.tbl_thu)
-        Return ma
-    End Function
-    ''' <summary>tbl_test rows written straight to the database, one per ten.</summary>
-    Private Shared Sub NewTests(ByVal ma As String, ByVal ParamArray tens As String())
-        Dim ds As New test4DataSet
-        For Each ten As String In tens
-            ds.tbl_test.Rows.Add(ma, ten, New Date(2012, 12, 12), Nothing)
-        Next
-        Call New test4DataSetTableAdapters.tbl_testTableAdapter().Update(ds.tbl_test)
-    End Sub
-    Private Shared Function DbTest(ByVal ma As String) As DataRow
-        Dim ds As New test4DataSet
-        Call New test4DataSetTableAdapters.tbl_testTableAdapter().Fill(ds.tbl_test)
-        Return ds.tbl_test.Select("ma = '" & ma & "'").FirstOrDefault()
     End Function
 
     ''' <summary>Form3 from the start: a new row typed with the keyboard is saved, found with the filter row and deleted, each in the database.</summary>
@@ -78,7 +54,7 @@ Public Class IUltraGridTests
             Type(f, "12/12/2012") : Key(f, Keys.Enter)
             Type(f, "gc") : Key(f, Keys.Enter)
             Assert.True(g.getLuu())
-            Dim saved As DataRow = DbTest(ma)
+            Dim saved As DataRow = Db("tbl_test", ma).FirstOrDefault()
             Assert.Equal({"dòng " & ma, "gc"}, {saved("ten"), saved("ghichu")})
             Assert.Equal(New Date(2012, 12, 12), saved("ngay"))
 
@@ -89,7 +65,7 @@ Public Class IUltraGridTests
             g.getSua()
             g.ActiveRow = shown
             Assert.True(g.getXoa())
-            Assert.Null(DbTest(ma))
+            Assert.Null(Db("tbl_test", ma).FirstOrDefault())
             Assert.Contains("Bạn có muốn xóa dòng này không ?", answer.Texts)
         End Using
     End Sub
@@ -105,11 +81,11 @@ Public Class IUltraGridTests
             Assert.Equal(New Date(2012, 12, 12), g.ActiveRow.Cells("ngay").Value)
             Type(f, ma) : Key(f, Keys.Down) : Key(f, Keys.Enter)
             Assert.Equal("ten", g.ActiveCell.Column.Key)
-            Assert.Equal("tên " & ma, DbTest(ma)("ten"))
+            Assert.Equal("tên " & ma, Db("tbl_test", ma).FirstOrDefault()("ten"))
             Key(f, Keys.Enter) : Key(f, Keys.Enter)
             Type(f, "gc") : Key(f, Keys.Enter)
             Application.DoEvents()
-            Assert.Equal("gc", DbTest(ma)("ghichu"))
+            Assert.Equal("gc", Db("tbl_test", ma).FirstOrDefault()("ghichu"))
             Assert.Same(g1.Rows(g1.Rows.Count - 1), g1.ActiveRow)
             Assert.True(g1.ActiveCell.IsInEditMode)
             Assert.Empty(answer.Texts)
@@ -124,7 +100,7 @@ Public Class IUltraGridTests
             Assert.False(g.getLuu())
             Assert.Equal({"Chưa có thông tin để 'Lưu'!!!"}, answer.Texts)
             Dim ma As String = NewThu()
-            NewTests(ma, "r")
+            AddTests(ma, "r")
             Assert.True(g.getRefresh())
             Assert.Contains(g.Rows.Cast(Of UltraGridRow), Function(r) ma.Equals(r.Cells("ma").Value))
         End Using
@@ -134,7 +110,7 @@ Public Class IUltraGridTests
     <Fact>
     Public Sub DeletesTheSelectedRows()
         Dim ma As String = NewThu()
-        NewTests(ma, "a", "b", "c")
+        AddTests(ma, "a", "b", "c")
         Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
             Dim g As IUltraGrid = Show(f)
             Dim view As DataGridView = g.Controls.OfType(Of DataGridView).Single()
@@ -145,7 +121,7 @@ Public Class IUltraGridTests
             Assert.Equal(2, g.Selected.Rows.Count)
             Assert.True(g.getXoa())
             Assert.Equal({"Bạn có muốn xóa những dòng này không ?"}, answer.Texts)
-            Assert.Equal("c", DbTest(ma)("ten"))
+            Assert.Equal("c", Db("tbl_test", ma).FirstOrDefault()("ten"))
             Assert.Equal(1, g.Rows.Cast(Of UltraGridRow).Count(Function(r) ma.Equals(r.Cells("ma").Value)))
         End Using
     End Sub
@@ -154,7 +130,7 @@ Public Class IUltraGridTests
     <Fact>
     Public Sub RefusesEmptyDuplicateAndUnlistedValues()
         Dim ma As String = NewThu()
-        NewTests(ma, "trùng " & ma)
+        AddTests(ma, "trùng " & ma)
         Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
             Dim g As IUltraGrid = Show(f)
             Dim old As DataRowView = g.Rows.Cast(Of UltraGridRow).Single(Function(r) ma.Equals(r.Cells("ma").Value)).ListObject
@@ -181,7 +157,7 @@ Public Class IUltraGridTests
     <Fact>
     Public Sub FilterRowHidesOtherRowsAndDatatableTakesOnlyShownOnes()
         Dim ma As String = NewThu()
-        NewTests(ma, "lọc " & ma & " 1", "lọc " & ma & " 2", "khác " & ma)
+        AddTests(ma, "lọc " & ma & " 1", "lọc " & ma & " 2", "khác " & ma)
         Using f As New Form3
             Dim g As IUltraGrid = Show(f)
             Find(Of TextBox)(f, "Filter_ten").Text = "LỌC " & ma
@@ -198,7 +174,7 @@ Public Class IUltraGridTests
     <Fact>
     Public Sub ReadonlyGridTakesNoEditsAddsOrDeletes()
         Dim ma As String = NewThu()
-        NewTests(ma, "khóa")
+        AddTests(ma, "khóa")
         Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
             Dim g As IUltraGrid = Show(f)
             Dim row As UltraGridRow = g.Rows.Cast(Of UltraGridRow).First(Function(r) ma.Equals(r.Cells("ma").Value))
