@@ -83,7 +83,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 Return
             End If
             If _popup Is Nothing Then
-                _popup = New ComboPopup
+                _popup = New ListPopup
                 _popup.Controls.Add(View)
             End If
             Dim sz As Size = PreferredDropDownSize
@@ -161,20 +161,6 @@ Namespace Infragistics.Win.UltraWinGrid
                 End Select
                 Return MyBase.IsInputKey(keyData)
             End Function
-        End Class
-
-        Private Class ComboPopup
-            Inherits Form
-            Friend Sub New()
-                FormBorderStyle = FormBorderStyle.None
-                ShowInTaskbar = False
-                StartPosition = FormStartPosition.Manual
-            End Sub
-            Protected Overrides ReadOnly Property ShowWithoutActivation As Boolean
-                Get
-                    Return True
-                End Get
-            End Property
         End Class
     End Class
 End Namespace
