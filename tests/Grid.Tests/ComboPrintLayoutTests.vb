@@ -76,7 +76,7 @@ Public Class ComboPrintLayoutTests
 
     ''' <summary>
     ''' Form21's first button saves the layout of the grid it was given, its second loads that file into its own grid:
-    ''' hidden columns, order, captions and widths come across.
+    ''' hidden columns, order, captions and widths come across, though the file held a longer earlier one.
     ''' </summary>
     <Fact>
     Public Sub Form21SavesOneGridsLayoutAndLoadsItIntoAnother()
@@ -91,6 +91,7 @@ Public Class ComboPrintLayoutTests
             .Columns("ma").Width = 37
         End With
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath("C:\test1.xml")))
+        IO.File.WriteAllText("C:\test1.xml", New String("x"c, 10000)) ' a longer earlier file: Save leaves its tail behind the layout
         Try
             Using f As New Form21(New IUltraDropDown, source, bs, t, Nothing)
                 f.Show()

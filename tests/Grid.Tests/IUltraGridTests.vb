@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Drawing
 Imports Infragistics.Win.UltraWinGrid
 ' The tests show forms and answer message boxes through Application.OpenForms: test classes must not run at the same time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -11,10 +12,18 @@ Public Class IUltraGridTests
     ''' <summary>Keys as the keyboard sends them: to the focused control (or the form's active one, which a window manager
     ''' refocuses after a message box), through the form's key preview.</summary>
     Private Shared Sub Send(ByVal f As Form, ByVal msg As Integer, ByVal w As Integer)
-        Dim c As Control = If(All(f).FirstOrDefault(Function(x) x.Focused), f.ActiveControl)
-        Dim m As Message = Message.Create(c.Handle, msg, New IntPtr(w), IntPtr.Zero)
+        Send(If(Application.OpenForms.Cast(Of Form).SelectMany(AddressOf All).FirstOrDefault(Function(x) x.Focused), f.ActiveControl), msg, w)
+    End Sub
+    Private Shared Sub Send(ByVal c As Control, ByVal msg As Integer, ByVal w As Integer, Optional ByVal x As Integer = 0, Optional ByVal y As Integer = 0)
+        Dim m As Message = Message.Create(c.Handle, msg, New IntPtr(w), New IntPtr(y << 16 Or x))
         If Not c.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {m})
         Application.DoEvents()
+    End Sub
+    ''' <summary>The left button pressed at (x, y) of c, moved to (toX, y) and let go there, as the mouse sends it.</summary>
+    Private Shared Sub Drag(ByVal c As Control, ByVal x As Integer, ByVal y As Integer, ByVal toX As Integer)
+        Send(c, &H201, 1, x, y)
+        Send(c, &H200, 1, toX, y)
+        Send(c, &H202, 0, toX, y)
     End Sub
     Private Shared Sub Key(ByVal f As Form, ByVal k As Keys)
         Send(f, &H100, k)
@@ -39,6 +48,15 @@ Public Class IUltraGridTests
         Dim g As IUltraGrid = Find(Of IUltraGrid)(f, "Tbl_testIUltraGrid")
         g.Focus()
         Return g
+    End Function
+    Private Shared Function ViewOf(ByVal g As IUltraGrid) As DataGridView
+        Return g.Controls.OfType(Of DataGridView).Single()
+    End Function
+    Private Shared Function RowOf(ByVal g As IUltraGrid, ByVal ma As String, ByVal ten As String) As UltraGridRow
+        Return g.Rows.Cast(Of UltraGridRow).Single(Function(r) ma.Equals(r.Cells("ma").Value) AndAlso ten.Equals(r.Cells("ten").Value))
+    End Function
+    Private Shared Function TenOf(ByVal ma As String) As String()
+        Return Db("tbl_test", ma).Select(Function(r) CStr(r("ten"))).OrderBy(Function(t) t).ToArray()
     End Function
 
     ''' <summary>Form3 from the start: a new row typed with the keyboard is saved, found with the filter row and deleted, each in the database.</summary>
@@ -207,6 +225,89 @@ Public Class IUltraGridTests
             Key(f, Keys.ShiftKey) : Type(f, ma) : Key(f, Keys.Tab)
             Assert.Same(g.Rows(g.Rows.Count - 1), g.ActiveRow)
             Assert.Equal({ma, "ten"}, {g.ActiveRow.Cells("ma").Value, g.ActiveCell.Column.Key})
+        End Using
+    End Sub
+
+    ''' <summary>Form11: after Làm tươi and after a delete, the row the grid shows as current is its active row, the one menu Xóa deletes.</summary>
+    <Fact>
+    Public Sub ShownRowIsTheActiveRowAfterRefreshAndDelete()
+        Dim ma As String = NewThu()
+        AddTests(ma, "a", "b", "c")
+        Using f As Form11 = CType(MoForm("Form11"), Form11), answer As New MessageBoxAnswer(DialogResult.Yes)
+            Dim g As IUltraGrid = f.Tbl_testIUltraGrid
+            f.Tbl_testBindingSource.Position = RowOf(g, ma, "b").Index
+            g.ContextMenuStrip.Items("LamTuoi").PerformClick() : Application.DoEvents()
+            Assert.Same(g.ActiveRow, ViewOf(g).CurrentRow.Tag)
+            g.ContextMenuStrip.Items("Xoa").PerformClick() : Application.DoEvents()
+            Assert.Equal({"a", "c"}, TenOf(ma))
+            Assert.Same(g.ActiveRow, ViewOf(g).CurrentRow.Tag)
+        End Using
+    End Sub
+
+    ''' <summary>Form3: Ctrl+D while a cell is edited deletes its row, though the key's character reaches the grid while the prompt is up, and the grid goes on taking keys.</summary>
+    <Fact>
+    Public Sub CtrlDWhileEditingDeletesTheRowAndTheGridGoesOn()
+        Dim ma As String = NewThu()
+        AddTests(ma, "a", "b")
+        Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
+            Dim g As IUltraGrid = Show(f)
+            g.ActiveCell = RowOf(g, ma, "a").Cells("ten")
+            Type(f, "x")
+            Dim editor As TextBox = g.Controls.OfType(Of TextBox).Single()
+            f.BeginInvoke(New MethodInvoker(Sub() Send(editor, &H102, 4)))
+            Key(f, Keys.Control Or Keys.D)
+            Assert.Equal({"b"}, TenOf(ma))
+            Assert.Null(Record.Exception(Sub() Key(f, Keys.Down)))
+        End Using
+    End Sub
+
+    ''' <summary>Form3: a click on a row selector makes its row the active row, the one Xóa deletes.</summary>
+    <Fact>
+    Public Sub ClickedRowSelectorsRowIsTheOneDeleted()
+        Dim ma As String = NewThu()
+        AddTests(ma, "a", "b", "c")
+        Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
+            Dim g As IUltraGrid = Show(f)
+            Dim view As DataGridView = ViewOf(g)
+            Dim row As DataGridViewRow = view.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Tag Is RowOf(g, ma, "c"))
+            view.FirstDisplayedScrollingRowIndex = row.Index
+            Dim box As Rectangle = view.GetRowDisplayRectangle(row.Index, True)
+            Drag(view, 5, box.Top + box.Height \ 2, 5)
+            f.UltraButton3.PerformClick()
+            Assert.Equal({"a", "b"}, TenOf(ma))
+        End Using
+    End Sub
+
+    ''' <summary>Form7: the keys typed into its combo after the first click on it stay in the combo and narrow its list.</summary>
+    <Fact>
+    Public Sub Form7ComboTakesTheKeysTypedAfterItsFirstClick()
+        Dim ma As String = NewThu()
+        Using f As Form7 = CType(MoForm("Form7"), Form7)
+            Dim cbo As IUltraCombo = f.Tbl_thuIUltraCombo
+            Drag(cbo.Textbox, 5, 5, 5)
+            Type(f, ma)
+            Assert.Equal(ma, cbo.Text)
+            Assert.Equal({ma}, cbo.Rows.Cast(Of UltraGridRow).Select(Function(r) r.Cells("ma").Text).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>Form3: a column width dragged on screen is the column's Width, which the layout saves (F12) and Làm tươi keeps.</summary>
+    <Fact>
+    Public Sub DraggedColumnWidthIsSavedAndKept()
+        Using f As New Form3
+            Dim g As IUltraGrid = Show(f)
+            Dim view As DataGridView = ViewOf(g)
+            Dim col As DataGridViewColumn = view.Columns("ten")
+            Dim width As Integer = col.Width + 40
+            Dim edge As Integer = view.GetColumnDisplayRectangle(col.Index, False).Right - 1
+            Drag(view, edge, view.ColumnHeadersHeight \ 2, edge + 40)
+            Assert.Equal(width, g.DisplayLayout.Bands(0).Columns("ten").Width)
+            g.getRefresh() : Application.DoEvents()
+            Assert.Equal(width, ViewOf(g).Columns("ten").Width)
+            Using ms As New IO.MemoryStream
+                g.DisplayLayout.Save(ms, PropertyCategories.All)
+                Assert.Contains("Width=""" & width & """", System.Text.Encoding.UTF8.GetString(ms.ToArray()))
+            End Using
         End Using
     End Sub
 End Class

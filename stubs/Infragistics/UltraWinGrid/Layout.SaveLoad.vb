@@ -16,12 +16,12 @@ Namespace Infragistics.Win.UltraWinGrid
             End Using
         End Sub
 
-        ' Reads the first element only, so bytes left behind by an earlier, longer save are ignored.
+        ' Reads the first element only, up to its end element, so bytes left behind by an earlier, longer save are ignored.
         Public Sub Load(ByVal stream As IO.Stream)
             Dim root As XElement
             Using r = XmlReader.Create(stream, New XmlReaderSettings With {.CloseInput = False})
                 r.MoveToContent()
-                root = CType(XNode.ReadFrom(r), XElement)
+                root = XElement.Load(r.ReadSubtree())
             End Using
             For Each e In root.Element("Band").Elements("Column")
                 For Each c As UltraGridColumn In Bands(0).Columns

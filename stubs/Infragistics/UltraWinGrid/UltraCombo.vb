@@ -89,9 +89,14 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim sz As Size = PreferredDropDownSize
             _popup.Size = New Size(If(sz.Width > 0, sz.Width, Math.Max(Width, 300)), If(sz.Height > 0, sz.Height, 200))
             _popup.Location = PointToScreen(New Point(0, Height))
-            _popup.Show(FindForm())
+            Dim focus As Boolean = ContainsFocus
+            Dim f As Form = FindForm()
+            _popup.Show(f)
             View.Rebuild()
             ShowPick()
+            ' the shown list takes the keyboard under Mono: it goes back to the text box
+            If focus AndAlso f IsNot Nothing AndAlso Form.ActiveForm IsNot f Then f.Activate()
+            If focus Then _textbox.Focus()
         End Sub
         Public Function PerformAction(ByVal action As UltraComboAction) As Boolean
             If IsDroppedDown Then _popup.Hide()

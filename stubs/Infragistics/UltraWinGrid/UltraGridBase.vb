@@ -625,6 +625,8 @@ Namespace Infragistics.Win.UltraWinGrid
                                     rc.GetString("DeleteMultipleRowsPrompt", "You have selected {0} rows for deletion. Choose Yes to delete the rows or No to exit."))
             Dim title As String = If(one, rc.GetString("DeleteSingleRowMessageTitle", "Delete Row"), rc.GetString("DeleteRowsMessageTitle", "Delete Rows"))
             If MessageBox.Show(text.Replace("{0}", rows.Count.ToString()), title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Return False
+            ' a key's KeyPress handled while the prompt was up may have put a cell of these rows back into edit mode
+            If EditCell IsNot Nothing AndAlso rows.Contains(EditCell.Row) Then ExitEdit(True)
             For Each r As UltraGridRow In rows
                 If ActiveRowF Is r Then
                     ActiveCellF = Nothing

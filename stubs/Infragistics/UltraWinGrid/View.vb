@@ -89,11 +89,11 @@ Namespace Infragistics.Win.UltraWinGrid
             If gr IsNot Nothing Then Fill(gr) Else _owner.InvalidateView()
         End Sub
 
-        ''' <summary>Shows the grid's active cell as the view's current cell and places the editor over an edited cell.</summary>
+        ''' <summary>Shows the grid's active cell (else its active row's first cell) as the view's current cell and places the editor over an edited cell.</summary>
         Friend Sub ShowCurrent()
             If _syncing OrElse Not IsHandleCreated Then Return
             Dim c As UltraGridCell = _owner.ActiveCellF
-            If c Is Nothing AndAlso _owner.ListOwner IsNot Nothing AndAlso _owner.ActiveRowF IsNot Nothing AndAlso Columns.Count > 0 Then c = _owner.ActiveRowF.Cells.CellFor(CType(Columns(0).Tag, UltraGridColumn))
+            If c Is Nothing AndAlso _owner.ActiveRowF IsNot Nothing AndAlso Columns.Count > 0 Then c = _owner.ActiveRowF.Cells.CellFor(CType(Columns(0).Tag, UltraGridColumn))
             If c IsNot Nothing Then
                 Dim gr As DataGridViewRow = FindRow(c.Row)
                 Dim dc As DataGridViewColumn = FindColumn(c.Column)
@@ -155,8 +155,11 @@ Namespace Infragistics.Win.UltraWinGrid
                 x += w
             Next
         End Sub
+        ''' <summary>A width set on screen (outside fill mode) becomes the column's Width.</summary>
         Protected Overrides Sub OnColumnWidthChanged(ByVal e As DataGridViewColumnEventArgs)
             MyBase.OnColumnWidthChanged(e)
+            Dim c As UltraGridColumn = TryCast(e.Column.Tag, UltraGridColumn)
+            If Not _syncing AndAlso c IsNot Nothing AndAlso AutoSizeColumnsMode <> DataGridViewAutoSizeColumnsMode.Fill AndAlso c.Width <> e.Column.Width Then c.Width = e.Column.Width
             AlignFilterBoxes()
             PlaceEditor()
         End Sub
@@ -188,14 +191,19 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Protected Overrides Sub OnCellMouseDown(ByVal e As DataGridViewCellMouseEventArgs)
             MyBase.OnCellMouseDown(e)
-            If e.Button <> MouseButtons.Left OrElse e.RowIndex < 0 OrElse e.RowIndex >= Rows.Count Then Return
+            If e.Button <> MouseButtons.Left OrElse e.RowIndex < 0 OrElse e.RowIndex >= Rows.Count OrElse e.ColumnIndex < 0 Then Return
             Dim r As UltraGridRow = CType(Rows(e.RowIndex).Tag, UltraGridRow)
-            If e.ColumnIndex < 0 Then
-                If _owner.ListOwner Is Nothing AndAlso r.IndexF >= 0 Then _owner.ActiveRow = r
-                Return
-            End If
             Dim cell As UltraGridCell = r.Cells.CellFor(CType(Columns(e.ColumnIndex).Tag, UltraGridColumn))
             BeginInvoke(New MethodInvoker(Sub() _owner.UserClickCell(cell)))
+        End Sub
+
+        ''' <summary>A click on a row selector makes its row the active row (Mono raises no CellMouseDown for it).</summary>
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            MyBase.OnMouseDown(e)
+            Dim hit As HitTestInfo = HitTest(e.X, e.Y)
+            If e.Button <> MouseButtons.Left OrElse hit.Type <> DataGridViewHitTestType.RowHeader OrElse hit.RowIndex >= Rows.Count Then Return
+            Dim r As UltraGridRow = CType(Rows(hit.RowIndex).Tag, UltraGridRow)
+            If _owner.ListOwner Is Nothing AndAlso r.IndexF >= 0 Then _owner.ActiveRow = r
         End Sub
 
         Protected Overrides Function IsInputKey(ByVal keyData As Keys) As Boolean
