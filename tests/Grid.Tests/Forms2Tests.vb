@@ -46,9 +46,12 @@ Public Class Forms2Tests
         Dim ma As String = NewMa()
         AddThu(ma, "t")
         Using answer As New MessageBoxAnswer(DialogResult.Yes), f As Form15 = CType(MoForm("Form15"), Form15)
-            ' The tbl_test grid hides ten and ngay, so the new row is put in its table as a finished entry would be.
-            f.Test4DataSet.tbl_test.Rows.Add(ma, "log " & ma, New Date(2012, 12, 12), "gc")
-            f.UltraButton3.PerformClick()
+            ' The tbl_test grid's designer hides ten and ngay; Nhập nhanh's shipped layout (xml\tbl_test.xml) shows them.
+            Menu(f.Tbl_testIUltraGrid, "NhapNhanh")
+            Assert.False(f.Tbl_testIUltraGrid.DisplayLayout.Bands(0).Columns("ten").Hidden OrElse f.Tbl_testIUltraGrid.DisplayLayout.Bands(0).Columns("ngay").Hidden)
+            Menu(f.Tbl_testIUltraGrid, "TaoMoi")
+            Enter(f.Tbl_testIUltraGrid, ma, "log " & ma, "12/12/2012", "gc")
+            f.UltraButton3.Focus() : f.UltraButton3.PerformClick()
             Menu(f.Tbl_test_logIUltraGrid1, "Luu")
             Dim saved As DataRow = Db("tbl_test_log", ma).Single()
             Assert.Equal({"log " & ma, "gc"}, {saved("ten"), saved("ghichu")})
