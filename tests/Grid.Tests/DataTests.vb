@@ -79,6 +79,29 @@ Public Class DataTests
         Assert.Empty(other.tbl_test.Select("ma = '" & ma & "n'"))
     End Sub
 
+    ''' <summary>
+    ''' The adapter's original-value check: an edit and a delete of a row that another user changed since it was read
+    ''' are both refused, and the other user's change stays.
+    ''' </summary>
+    <Fact>
+    Public Sub EditAndDeleteOfARowChangedMeanwhileAreRefused()
+        Dim adapter As New test4DataSetTableAdapters.tbl_testTableAdapter
+        Dim ma As String = NewMa()
+        AddTests(ma, "a")
+        Dim mine As New test4DataSet, theirs As New test4DataSet
+        adapter.Fill(mine.tbl_test)
+        adapter.Fill(theirs.tbl_test)
+        mine.tbl_test.Select("ma = '" & ma & "'")(0)("ghichu") = "mine"
+        Assert.Equal(1, adapter.Update(mine.tbl_test))
+        Dim stale As DataRow = theirs.tbl_test.Select("ma = '" & ma & "'")(0)
+        stale("ten") = "theirs"
+        Assert.Throws(Of DBConcurrencyException)(Function() adapter.Update(theirs.tbl_test))
+        stale.Delete()
+        Assert.Throws(Of DBConcurrencyException)(Function() adapter.Update(theirs.tbl_test))
+        Dim saved As DataRow = Db("tbl_test", ma).Single()
+        Assert.Equal({"a", "mine"}, {saved("ten"), saved("ghichu")})
+    End Sub
+
     <Fact>
     Public Sub SetDinhDangVietNamUsesDayMonthYear()
         Dim saved As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
