@@ -89,11 +89,9 @@ Public Class DataTests
         Dim ma As String = NewMa()
         AddTests(ma, "a")
         Dim mine As New test4DataSet, theirs As New test4DataSet
-        adapter.Fill(mine.tbl_test)
-        adapter.Fill(theirs.tbl_test)
-        mine.tbl_test.Select("ma = '" & ma & "'")(0)("ghichu") = "mine"
+        Dim stale As DataRow = Refill(adapter, theirs.tbl_test, ma)
+        Refill(adapter, mine.tbl_test, ma)("ghichu") = "mine"
         Assert.Equal(1, adapter.Update(mine.tbl_test))
-        Dim stale As DataRow = theirs.tbl_test.Select("ma = '" & ma & "'")(0)
         stale("ten") = "theirs"
         Assert.Throws(Of DBConcurrencyException)(Function() adapter.Update(theirs.tbl_test))
         stale.Delete()

@@ -131,7 +131,7 @@ Public Class IUltraGridTests
         AddTests(ma, "a", "b", "c")
         Using f As New Form3, answer As New MessageBoxAnswer(DialogResult.Yes)
             Dim g As IUltraGrid = Show(f)
-            Dim view As DataGridView = g.Controls.OfType(Of DataGridView).Single()
+            Dim view As DataGridView = ViewOf(g)
             For Each r As DataGridViewRow In view.Rows
                 Dim row As UltraGridRow = CType(r.Tag, UltraGridRow)
                 r.Selected = row.Index >= 0 AndAlso ma.Equals(row.Cells("ma").Value) AndAlso row.Cells("ten").Text <> "c"
