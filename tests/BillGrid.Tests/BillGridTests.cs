@@ -42,6 +42,7 @@ public class BillGridTests
     class HostPage : Page
     {
         public readonly BillGrid Grid = new BillGrid { ID = "G", BillType = 1 };
+        public HostPage() { AppRelativeVirtualPath = "~/Default.aspx"; }
         protected override void FrameworkInitialize()
         {
             base.FrameworkInitialize();
@@ -68,15 +69,19 @@ public class BillGridTests
         }).ToList();
     }
 
-    [Fact]
-    public void CreateFrame_RendersHeaderTemplateRowAndDiscountScript()
+    static Host HostAt(string virtualDir)
     {
         string web = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "web");
         Directory.CreateDirectory(Path.Combine(web, "bin"));
         foreach (string f in new[] { "BillGrid.dll", "BillGrid.Tests.dll" })
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, f), Path.Combine(web, "bin", f), true);
-        Host host = (Host)ApplicationHost.CreateApplicationHost(typeof(Host), "/app", web);
-        string html = host.Render(new[] {
+        return (Host)ApplicationHost.CreateApplicationHost(typeof(Host), virtualDir, web);
+    }
+
+    [Fact]
+    public void CreateFrame_RendersHeaderTemplateRowAndDiscountScript()
+    {
+        string html = HostAt("/app").Render(new[] {
             new[] { "3", "Amount", "Amount", "1", "90", "2", "1", "0", "-1", "true", "true", "false", "5", "", "<qty>*<Price>" },
             new[] { "1", "Quantity", "Qty", "1", "60", "-1", "1", "0", "-1", "true", "false", "true", "1", "Price,Amount", "" },
             new[] { "4", "Discount", "Discount", "0", "0", "-1", "0", "0", "-1", "true", "false", "true", "10", "", "" },
@@ -101,6 +106,11 @@ public class BillGridTests
         Assert.Equal(new[] { "DSCT", "true", "0" }, new[] { discount["CheckType"], discount["disabled"], discount["toNext"] });
         Assert.False(discount.ContainsKey("IsMust"));
         Assert.Contains("<script>var nonDiscount=true;</script>", html);
+
+        // At the site root the images' paths start with a single slash.
+        html = HostAt("/").Render(new[] { new[] { "1", "A", "A", "1", "50", "-1", "0", "0", "-1", "true", "true", "true", "0", "", "" } });
+        Assert.Contains("src=\"/Images/tutu04.gif\"", Cells(html, "G_HeaderRow")[2]["#text"]);
+        Assert.Contains("src=\"/Images/close.gif\"", Cells(html, "G_BodyRow")[2]["#text"]);
     }
 
     [Fact]

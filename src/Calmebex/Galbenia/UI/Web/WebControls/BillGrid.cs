@@ -340,7 +340,7 @@ namespace Calmebex.Galbenia.UI.Web.WebControls
 			td1.Width=Unit.Pixel(22);
 			Tr.Cells.Add(td1);
 			System.Web.UI.WebControls.Image img=new System.Web.UI.WebControls.Image();
-			img.ImageUrl=Page.Request.ApplicationPath +"/Images/tutu04.gif";
+			img.ImageUrl=Page.ResolveUrl("~/Images/tutu04.gif");
 			td1.Controls.Add(img);
 			td1.HorizontalAlign=HorizontalAlign.Center;
 			// The add-rows click calls onGridAddRows only if the page defines it.
@@ -429,7 +429,7 @@ namespace Calmebex.Galbenia.UI.Web.WebControls
 					td.Width=Unit.Pixel(22);
 					HiddenRow.Cells.Add(td);
 					System.Web.UI.WebControls.Image img1=new System.Web.UI.WebControls.Image();
-					img1.ImageUrl=this.Page.ResolveUrl(Page.Request.ApplicationPath+ "/Images/close.gif");
+					img1.ImageUrl=this.Page.ResolveUrl("~/Images/close.gif");
 					td.Controls.Add(img1);
 					img1.ID=  "Img_Close";
 					td.Style.Add("cursor","hand");
