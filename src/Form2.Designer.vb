@@ -208,7 +208,7 @@ Partial Class Form2
         '
         'Tbl_thuIUltraDropDown
         '
-        Me.Tbl_thuIUltraDropDown.DataSource = Me.Tbl_testBindingSource
+        Me.Tbl_thuIUltraDropDown.DataSource = Me.Tbl_thuBindingSource
         Me.Tbl_thuIUltraDropDown.DisplayMember = "ma"
         Me.Tbl_thuIUltraDropDown.Location = New System.Drawing.Point(350, 48)
         Me.Tbl_thuIUltraDropDown.Name = "Tbl_thuIUltraDropDown"

@@ -22,7 +22,7 @@ Public Class Form21
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim fs As New System.IO.FileStream("C:\test1.xml", IO.FileMode.OpenOrCreate)
+        Dim fs As New System.IO.FileStream("C:\test1.xml", IO.FileMode.Create)
         fs.Seek(0, System.IO.SeekOrigin.Begin)
         ' Saves the grid passed in, not IUltraGrid1; Button2 loads the file into IUltraGrid1.
         utg.DisplayLayout.Save(fs, Infragistics.Win.UltraWinGrid.PropertyCategories.All)
@@ -32,10 +32,10 @@ Public Class Form21
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' FileMode.Open throws if the file is missing, so Button1 must have run first.
-        Dim fs As New System.IO.FileStream("C:\test1.xml", IO.FileMode.Open)
-        fs.Seek(0, System.IO.SeekOrigin.Begin)
-        IUltraGrid1.DisplayLayout.Load(fs)
-        fs.Close()
+        Using fs As New System.IO.FileStream("C:\test1.xml", IO.FileMode.Open)
+            fs.Seek(0, System.IO.SeekOrigin.Begin)
+            IUltraGrid1.DisplayLayout.Load(fs)
+        End Using
 
     End Sub
 End Class

@@ -4,8 +4,9 @@ Public Class Form25
     Private Sub DmkhachhangBindingNavigatorSaveItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DmkhachhangBindingNavigatorSaveItem.Click
         ' Validate and then EndEdit commit the value still being typed, so UpdateAll sees it.
         Me.Validate()
-        Me.DmkhachhangBindingSource.EndEdit()
-        Me.TableAdapterManager.UpdateAll(Me.ErpharmaDataSet)
+        Me.Tbl_testBindingSource.EndEdit()
+        Me.Tbl_thuBindingSource.EndEdit()
+        Me.TableAdapterManager1.UpdateAll(Me.Test4DataSet)
 
     End Sub
 

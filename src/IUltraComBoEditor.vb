@@ -25,11 +25,6 @@ Public Class IUltraComBoEditor
 
         'Add the button to the editor.
         ButtonsLeft.Add(DropDownEditorButton1)
-        ' These fixed bounds and tab index overwrite the values set on the form each time this is
-        ' called.
-        Me.Location = New System.Drawing.Point(571, 12)
-        Me.Size = New System.Drawing.Size(144, 21)
-        Me.TabIndex = 4
         Me.Text = ""
     End Sub
 End Class

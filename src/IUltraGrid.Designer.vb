@@ -157,7 +157,8 @@ Partial Class IUltraGrid
         '
         'SaveFileDialog1
         '
-        Me.SaveFileDialog1.Filter = """Xml files (*.xml) | All files (*.*)"""
+        Me.SaveFileDialog1.AddExtension = False
+        Me.SaveFileDialog1.Filter = "Xml files (*.xml)|*.xml|All files (*.*)|*.*"
         '
         'IUltraGrid
         '

@@ -53,8 +53,8 @@ Partial Public Class IUltraGrid
     Private rowError As String = ""
     Private cellError As String = ""
     ''' <summary>
-    ''' Shared by setInitializeRow, setAfterRowInsert and checkRowActiveUltraGrid; it holds
-    ''' whichever column name was set last.
+    ''' Shared by setInitializeRow and setAfterRowInsert; it holds whichever column name was set
+    ''' last.
     ''' </summary>
     Private stencot As String = ""
 
@@ -770,7 +770,7 @@ Partial Public Class IUltraGrid
             If e.KeyCode = Keys.Enter Or _
             e.KeyCode = Keys.Tab Or _
             e.KeyCode = Keys.Next Then
-                If Not Me.ActiveRow.Index = -1 Then
+                If Me.ActiveRow IsNot Nothing AndAlso Not Me.ActiveRow.Index = -1 Then
                     If Not getIsReadonly() Then
                         ' When the active cell is the stop column set by setFocusCellUltraGrid or
                         ' setFocusIUltraGrid, focus jumps to KeyDownUltraGridNext on a new row.
@@ -846,7 +846,7 @@ Partial Public Class IUltraGrid
                 End Try
 
             ElseIf e.KeyCode = Keys.ShiftKey Then
-                If getContainsSearchtoShift(Me.ActiveCell.Column.Key) Then
+                If Me.ActiveCell IsNot Nothing AndAlso getContainsSearchtoShift(Me.ActiveCell.Column.Key) Then
                     setTimKiemShift()
                     Return True
                 End If
@@ -1152,11 +1152,12 @@ Partial Public Class IUltraGrid
         ' SupportDataErrorInfo. A column is marked when it is a required String column holding
         ' DBNull, a required DateTime column failing IsDate, or a required numeric column failing
         ' IsNumeric. Any setCotBatLoi column holding DBNull is also marked. A passing check clears
-        ' that column's error with "". Each row's ListObject must be a DataRowView, so the grid
-        ' must be bound to a DataTable or DataView.
+        ' that column's error with "". The row's error is set when any of its columns is marked.
+        ' Each row's ListObject must be a DataRowView, so the grid must be bound to a DataTable or
+        ' DataView.
         Dim ugrid As UltraGrid = CType(sender, UltraGrid)
         Dim dtvrow As DataRowView = CType(e.Row.ListObject, DataRowView)
-        dtvrow.Row.RowError = rowError
+        rowError = ""
 
         If dataTable Is Nothing = False Then
             Dim column As DataColumn
@@ -1180,7 +1181,6 @@ Partial Public Class IUltraGrid
                             cellError = "Ô dữ liệu bị lỗi"
                             dtvrow.Row.SetColumnError(stencot, cellError)
                         Else
-                            rowError = ""
                             cellError = ""
                             dtvrow.Row.SetColumnError(stencot, cellError)
                         End If
@@ -1196,7 +1196,6 @@ Partial Public Class IUltraGrid
                         dtvrow.Row.SetColumnError(stencot, cellError)
 
                     Else
-                        rowError = ""
                         cellError = ""
                         dtvrow.Row.SetColumnError(stencot, cellError)
 
@@ -1209,7 +1208,6 @@ Partial Public Class IUltraGrid
                         cellError = "Ô dữ liệu bị lỗi"
                         dtvrow.Row.SetColumnError(stencot, cellError)
                     Else
-                        rowError = ""
                         cellError = ""
                         dtvrow.Row.SetColumnError(stencot, cellError)
                     End If
@@ -1232,6 +1230,7 @@ Partial Public Class IUltraGrid
 
             Next
         End If
+        dtvrow.Row.RowError = rowError
 
     End Sub
     Public Sub setThemCotUnique(ByVal tên_cột_unique As String)
@@ -1340,8 +1339,8 @@ Partial Public Class IUltraGrid
                         Dim sCell As String = (CType(obj.getListObjUtilsect.Item(j), ObjUtils).getCell)
                         Dim ssKey As Object = CType(CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObject, UltraDropDown).ValueMember
                         Dim dt_Input As DataTable = (CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObj_datatable)
-                        If stencot = sCell Then
-                            If Not obj.getKiemTraItemTrongDatatable(dt_Input, Me.ActiveRow.Cells(stencot).Value, ssKey) And Me.ActiveRow.Cells(stencot).IsActiveCell Then
+                        If c.Key = sCell Then
+                            If Not obj.getKiemTraItemTrongDatatable(dt_Input, Me.ActiveRow.Cells(c.Key).Value, ssKey) And Me.ActiveRow.Cells(c.Key).IsActiveCell Then
                                 MessageBox.Show("'" & sCotTenHead & "' không đúng , bạn phải chọn giá trị khác !!!", m_sTieuDe, MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 Return False
                             End If
@@ -2089,10 +2088,10 @@ Partial Public Class IUltraGrid
     ''' <remarks></remarks>
     Public Function getDatatableTuIUltraGrid() As DataTable
         ' Copies the rows the filter leaves visible into a new table, writing each cell's display
-        ' Text, which each DataColumn then converts. Only String, Decimal, Double, integer and
-        ' DateTime columns get a DataColumn. Values are placed by grid column index, so the
-        ' indexes line up only when every band-0 column has one of those types. Integer columns
-        ' become SqlInt32 here.
+        ' Text, which each DataColumn then converts; an empty Text in a column of another type than
+        ' String is written as DBNull. Only String, Decimal, Double, integer and DateTime columns
+        ' get a DataColumn, and values are placed by column key. Integer columns become Int32
+        ' here.
         Dim dt As New DataTable()
         Dim row As UltraGridRow
         Dim cell As UltraGridCell
@@ -2119,7 +2118,7 @@ Partial Public Class IUltraGrid
             End If
 
             If (c.DataType.ToString = "System.Int16" Or c.DataType.ToString = "System.Int32" Or c.DataType.ToString = "System.Int64") Then
-                newCol.DataType = Type.GetType("System.Data.SqlTypes.SqlInt32")
+                newCol.DataType = Type.GetType("System.Int32")
                 dt.Columns.Add(newCol)
             End If
 
@@ -2136,7 +2135,7 @@ Partial Public Class IUltraGrid
             ' Filtered-out rows are skipped, so the result matches what the filter shows.
             If Not row.IsFilteredOut Then
                 For Each cell In row.Cells
-                    newRow.Item(cell.Column.Index) = cell.Text
+                    If dt.Columns.Contains(cell.Column.Key) Then newRow.Item(cell.Column.Key) = If(cell.Text = "" And dt.Columns(cell.Column.Key).DataType IsNot GetType(String), DBNull.Value, CObj(cell.Text))
                     writeRow = True
                 Next
             End If
@@ -2204,7 +2203,7 @@ Partial Public Class IUltraGrid
 
             If Not row.IsFilteredOut Then
                 For Each cell In row.Cells
-                    newRow.Item(cell.Column.Index) = cell.Text
+                    If dt.Columns.Contains(cell.Column.Key) Then newRow.Item(cell.Column.Key) = If(cell.Text = "" And dt.Columns(cell.Column.Key).DataType IsNot GetType(String), DBNull.Value, CObj(cell.Text))
                     writeRow = True
                 Next
             End If
@@ -2300,10 +2299,10 @@ Partial Public Class IUltraGrid
             ' dialog must be named after dataTable.TableName and placed there. Any failure,
             ' including a missing file or an unset dataTable, shows the same message.
             Dim path As String = Application.StartupPath() & "\xml\" & Me.dataTable.TableName & ".xml"
-            Dim fs As New IO.FileStream(path, IO.FileMode.Open)
-            fs.Seek(0, IO.SeekOrigin.Begin)
-            Me.DisplayLayout.Load(fs)
-            fs.Close()
+            Using fs As New IO.FileStream(path, IO.FileMode.Open)
+                fs.Seek(0, IO.SeekOrigin.Begin)
+                Me.DisplayLayout.Load(fs)
+            End Using
         Catch ex As Exception
             MessageBox.Show("xem lại file xml")
         End Try
@@ -2315,10 +2314,10 @@ Partial Public Class IUltraGrid
             ' Loads the "_cv" layout, then setGiaoDien_Doi_ThongTin overrides part of it: no
             ' adding, no deleting and no row summaries.
             Dim path As String = Application.StartupPath() & "\xml\" & Me.dataTable.TableName & "_cv.xml"
-            Dim fs As New IO.FileStream(path, IO.FileMode.Open)
-            fs.Seek(0, IO.SeekOrigin.Begin)
-            Me.DisplayLayout.Load(fs)
-            fs.Close()
+            Using fs As New IO.FileStream(path, IO.FileMode.Open)
+                fs.Seek(0, IO.SeekOrigin.Begin)
+                Me.DisplayLayout.Load(fs)
+            End Using
             setGiaoDien_Doi_ThongTin()
         Catch ex As Exception
             MessageBox.Show("xem lại file xml_cv")

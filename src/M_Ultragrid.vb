@@ -338,7 +338,7 @@ Module M_Ultragrid
         ' the data source as it was.
         Try
             Dim dv As New DataView(data)
-            dv.RowFilter = colValueSearch01 & " like '%" & cbo.Text.Trim() & "%' or " & colValueSearch02 & " like '%" & cbo.Text.Trim() & "%'"
+            dv.RowFilter = colValueSearch01 & " like '%" & Replace(cbo.Text.Trim(), "'", "''") & "%' or " & colValueSearch02 & " like '%" & Replace(cbo.Text.Trim(), "'", "''") & "%'"
             cbo.DataSource = dv
             If dv.Count = 1 Then
                 ' cbo.Rows(0) is the single match only because the combo was bound to dv just
@@ -362,7 +362,7 @@ Module M_Ultragrid
     Public Sub quickSearchZendenor(ByVal data As DataTable, ByVal colValueSearch01 As String, ByVal colValueSearch02 As String, ByVal cbo As Infragistics.Win.UltraWinGrid.UltraCombo)
         Try
             Dim dv As New DataView(data)
-            dv.RowFilter = colValueSearch01 & " like '" & cbo.Text.Trim & "%' or " & colValueSearch02 & " like '" & cbo.Text.Trim() & "%'"
+            dv.RowFilter = colValueSearch01 & " like '" & Replace(cbo.Text.Trim, "'", "''") & "%' or " & colValueSearch02 & " like '" & Replace(cbo.Text.Trim(), "'", "''") & "%'"
             If dv.Count = 1 Then
                 cbo.Value = dv(0).Item(0).ToString
             Else
@@ -380,7 +380,7 @@ Module M_Ultragrid
     Public Sub setComboTimKiemNhanh(ByVal data As DataTable, ByVal colValueSearch01 As String, ByVal colValueSearch03 As String, ByVal colValueSearch02 As String, ByVal cbo As Infragistics.Win.UltraWinGrid.UltraCombo)
         Try
             Dim dv As New DataView(data)
-            dv.RowFilter = colValueSearch01 & " like '%" & cbo.Text.Trim() & "%' or " & colValueSearch02 & " like '%" & cbo.Text.Trim() & "%' or " & colValueSearch03 & " like '%" & cbo.Text.Trim() & "%'"
+            dv.RowFilter = colValueSearch01 & " like '%" & Replace(cbo.Text.Trim(), "'", "''") & "%' or " & colValueSearch02 & " like '%" & Replace(cbo.Text.Trim(), "'", "''") & "%' or " & colValueSearch03 & " like '%" & Replace(cbo.Text.Trim(), "'", "''") & "%'"
             cbo.DataSource = dv
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -395,7 +395,7 @@ Module M_Ultragrid
     Public Sub setComboTimKiemNhanh(ByVal data As DataTable, ByVal tencot_dulieu1 As String, ByVal tencot_dulieu2 As String, ByVal udd As Infragistics.Win.UltraWinGrid.UltraDropDown, ByVal tencot_ultradropdown As String)
         Try
             Dim dv As New DataView(data)
-            dv.RowFilter = tencot_dulieu1 & " like '%" & udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString & "%' or " & tencot_dulieu2 & " like '%" & udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString & "%'"
+            dv.RowFilter = tencot_dulieu1 & " like '%" & Replace(udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString, "'", "''") & "%' or " & tencot_dulieu2 & " like '%" & Replace(udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString, "'", "''") & "%'"
             udd.DataSource = dv
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -404,7 +404,7 @@ Module M_Ultragrid
     Public Sub setComboTimKiemNhanh(ByVal data As DataTable, ByVal tencot_dulieu1 As String, ByVal tencot_dulieu2 As String, ByVal tencot_dulieu3 As String, ByVal udd As Infragistics.Win.UltraWinGrid.UltraDropDown, ByVal tencot_ultradropdown As String)
         Try
             Dim dv As New DataView(data)
-            dv.RowFilter = tencot_dulieu1 & " like '%" & udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString & "%' or " & tencot_dulieu2 & " like '%" & udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString & "%' or " & tencot_dulieu3 & " like '%" & udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString & "%'"
+            dv.RowFilter = tencot_dulieu1 & " like '%" & Replace(udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString, "'", "''") & "%' or " & tencot_dulieu2 & " like '%" & Replace(udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString, "'", "''") & "%' or " & tencot_dulieu3 & " like '%" & Replace(udd.ActiveRow.Cells(tencot_ultradropdown).Value.ToString, "'", "''") & "%'"
             udd.DataSource = dv
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -430,7 +430,7 @@ Module M_Ultragrid
                     If IsDate(svalue) Then
                         sSQL = sSQL & dt.Columns(index).ColumnName & " = " & "'" & Format(CDate(svalue), "yyyy-MM-dd") & "' or "
                     Else
-                        sSQL = sSQL & "CONVERT(" & dt.Columns(index).ColumnName & ", System.String) LIKE '%" & svalue & "%' or "
+                        sSQL = sSQL & "CONVERT(" & dt.Columns(index).ColumnName & ", System.String) LIKE '%" & Replace(svalue, "'", "''") & "%' or "
                     End If
                 End If
                 If dt.Columns(index).DataType.ToString = "System.Double" Or dt.Columns(index).DataType.ToString = "System.Decimal" Or _
@@ -439,11 +439,11 @@ Module M_Ultragrid
                     If IsNumeric(svalue) Then
                         sSQL = sSQL & dt.Columns(index).ColumnName & " = " & svalue & " or "
                     Else
-                        sSQL = sSQL & "CONVERT(" & dt.Columns(index).ColumnName & ", System.String) LIKE '%" & svalue & "%' or "
+                        sSQL = sSQL & "CONVERT(" & dt.Columns(index).ColumnName & ", System.String) LIKE '%" & Replace(svalue, "'", "''") & "%' or "
                     End If
                 End If
                 If dt.Columns(index).DataType.ToString = "System.String" Then
-                    sSQL = sSQL & dt.Columns(index).ColumnName & " like '%" & svalue & "%' or "
+                    sSQL = sSQL & dt.Columns(index).ColumnName & " like '%" & Replace(svalue, "'", "''") & "%' or "
                 End If
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
@@ -634,9 +634,7 @@ Module M_Ultragrid
     ''' </summary>
     Public Sub setUltragrid_InitializeRow(ByVal e As Infragistics.Win.UltraWinGrid.InitializeRowEventArgs, ByVal datatable As DataTable, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal ht As System.Collections.Hashtable)
         Dim drv As DataRowView = CType(e.Row.ListObject, DataRowView)
-        ' RowError receives the module-level rowError as it stands on entry. The loop below
-        ' changes only that field, not this row's RowError.
-        drv.Row.RowError = rowError
+        rowError = ""
         For Each column As DataColumn In datatable.Columns
             stencot = column.ColumnName
             Dim loaidulieu As String = datatable.Columns.Item(stencot).DataType.ToString
@@ -650,7 +648,6 @@ Module M_Ultragrid
                     cellError = "Ô dữ liệu bị lỗi"
                     drv.Row.SetColumnError(stencot, cellError)
                 Else
-                    rowError = ""
                     cellError = ""
                     drv.Row.SetColumnError(stencot, cellError)
                 End If
@@ -661,7 +658,6 @@ Module M_Ultragrid
                     cellError = "Ô dữ liệu bị lỗi"
                     drv.Row.SetColumnError(stencot, cellError)
                 Else
-                    rowError = ""
                     cellError = ""
                     drv.Row.SetColumnError(stencot, cellError)
 
@@ -670,12 +666,12 @@ Module M_Ultragrid
             If loaidulieu = "System.Double" Or loaidulieu = "System.Decimal" Or loaidulieu = "System.Int16" Or loaidulieu = "System.Int32" Or loaidulieu = "System.Int64" Then
                 If Not IsNumeric(e.Row.Cells(stencot).Value) And cophepnull = "False" Then
                 Else
-                    rowError = ""
                     cellError = ""
                     drv.Row.SetColumnError(stencot, cellError)
                 End If
             End If
         Next
+        drv.Row.RowError = rowError
     End Sub
     ''' <summary>
     ''' Unlike the overload above, an empty string in a required String column passes and required
@@ -684,7 +680,7 @@ Module M_Ultragrid
     ''' </summary>
     Public Sub setUltragrid_InitializeRow(ByVal e As Infragistics.Win.UltraWinGrid.InitializeRowEventArgs, ByVal datatable As DataTable, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal lstLoi As ArrayList)
         Dim drv As DataRowView = CType(e.Row.ListObject, DataRowView)
-        drv.Row.RowError = rowError
+        rowError = ""
         For Each column As DataColumn In datatable.Columns
             stencot = column.ColumnName
             Dim loaidulieu As String = datatable.Columns.Item(stencot).DataType.ToString
@@ -696,7 +692,6 @@ Module M_Ultragrid
                     cellError = "Ô dữ liệu bị lỗi"
                     drv.Row.SetColumnError(stencot, cellError)
                 Else
-                    rowError = ""
                     cellError = ""
                     drv.Row.SetColumnError(stencot, cellError)
                 End If
@@ -707,7 +702,6 @@ Module M_Ultragrid
                     cellError = "Ô dữ liệu bị lỗi"
                     drv.Row.SetColumnError(stencot, cellError)
                 Else
-                    rowError = ""
                     cellError = ""
                     drv.Row.SetColumnError(stencot, cellError)
                 End If
@@ -718,7 +712,6 @@ Module M_Ultragrid
                     cellError = "Ô dữ liệu bị lỗi"
                     drv.Row.SetColumnError(stencot, cellError)
                 Else
-                    rowError = ""
                     cellError = ""
                     drv.Row.SetColumnError(stencot, cellError)
                 End If
@@ -736,6 +729,7 @@ Module M_Ultragrid
                 End If
             Next
         Next
+        drv.Row.RowError = rowError
     End Sub
 
     ''' <summary>
@@ -745,7 +739,7 @@ Module M_Ultragrid
     Public Sub setUltragrid_InitializeRow(ByVal e As Infragistics.Win.UltraWinGrid.InitializeRowEventArgs, ByVal datatable As DataTable, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid)
 
         Dim drv As DataRowView = CType(e.Row.ListObject, DataRowView)
-        drv.Row.RowError = rowError
+        rowError = ""
         For Each column As DataColumn In datatable.Columns
             stencot = column.ColumnName
             Dim loaidulieu As String = datatable.Columns.Item(stencot).DataType.ToString
@@ -757,7 +751,6 @@ Module M_Ultragrid
                     cellError = "Ô dữ liệu bị lỗi"
                     drv.Row.SetColumnError(stencot, cellError)
                 Else
-                    rowError = ""
                     cellError = ""
                     drv.Row.SetColumnError(stencot, cellError)
                 End If
@@ -768,7 +761,6 @@ Module M_Ultragrid
                     cellError = "Ô dữ liệu bị lỗi"
                     drv.Row.SetColumnError(stencot, cellError)
                 Else
-                    rowError = ""
                     cellError = ""
                     drv.Row.SetColumnError(stencot, cellError)
                 End If
@@ -779,12 +771,12 @@ Module M_Ultragrid
                     cellError = "Ô dữ liệu bị lỗi"
                     drv.Row.SetColumnError(stencot, cellError)
                 Else
-                    rowError = ""
                     cellError = ""
                     drv.Row.SetColumnError(stencot, cellError)
                 End If
             End If
         Next
+        drv.Row.RowError = rowError
     End Sub
     ''' <summary>
     ''' Fills the inserted row with defaults from ht: each key equal to a DataColumn name sets that

@@ -93,8 +93,8 @@ Module M_Utils
             dr = dt.NewRow
             If Not row.IsFilteredOut Then
                 For Each cell As Infragistics.Win.UltraWinGrid.UltraGridCell In row.Cells
-                    ' The cell is placed by its grid column index, not by column key.
-                    dr(cell.Column.Index) = cell.Value
+                    ' The cell is placed by its column key; cells of columns not copied are skipped.
+                    If dt.Columns.Contains(cell.Column.Key) Then dr(cell.Column.Key) = cell.Value
                     addrow = True
                 Next
             End If

@@ -1209,12 +1209,12 @@ Public Class ObjUtils
     Public Sub CustomizeKeyActionMappings(ByVal dtp As UltraCalendarCombo)
         Dim newMap As New Infragistics.Win.UltraWinSchedule.CalendarCombo.KeyActionMapping(Keys.Down, _
             Infragistics.Win.UltraWinSchedule.CalendarCombo.CalendarComboAction.ClosePopup, _
-            Infragistics.Win.UltraWinSchedule.CalendarCombo.CalendarComboState.PopupOpen, _
             Infragistics.Win.UltraWinSchedule.CalendarCombo.CalendarComboState.None, _
+            Infragistics.Win.UltraWinSchedule.CalendarCombo.CalendarComboState.PopupOpen, _
             Infragistics.Win.SpecialKeys.All, _
             Infragistics.Win.SpecialKeys.None)
 
-        For Each actionMap As Infragistics.Win.UltraWinSchedule.CalendarCombo.KeyActionMapping In dtp.KeyActionMappings
+        For Each actionMap As Infragistics.Win.UltraWinSchedule.CalendarCombo.KeyActionMapping In dtp.KeyActionMappings.Cast(Of Infragistics.Win.UltraWinSchedule.CalendarCombo.KeyActionMapping)().ToArray()
             If (actionMap.ActionCode = Infragistics.Win.UltraWinSchedule.CalendarCombo.CalendarComboAction.DropdownCalendar) Or (actionMap.ActionCode = Infragistics.Win.UltraWinSchedule.CalendarCombo.CalendarComboAction.ClosePopup) Then
                 dtp.KeyActionMappings.Remove(actionMap)
             End If
@@ -1301,8 +1301,8 @@ Public Class ObjUtils
         End If
     End Sub
     ''' <summary>
-    ''' Adds a new row through band 0 and activates a cell in it. getCotDauTien runs first and sets
-    ''' sCellName to the first visible column, and that column is the one activated. AllowAddNew is
+    ''' Adds a new row through band 0 and activates the cell of the column that the caller put in
+    ''' sCellName (getCotDauTien's first visible column when none was set). AllowAddNew is
     ''' switched to Yes for the AddNew call and back to FixedAddRowOnTop afterwards. The row taken
     ''' as the new one is the last in Rows. Any failure here, such as a grid with no columns or an
     ''' unknown key, ends the method silently before edit mode is entered.
@@ -1311,7 +1311,7 @@ Public Class ObjUtils
         utg.Focus()
         utg.DisplayLayout.Override.AllowAddNew = AllowAddNew.Yes
         Try
-            getCotDauTien(utg)
+            If sCellName Is Nothing Then getCotDauTien(utg)
             utg.DisplayLayout.Bands(0).AddNew()
             utg.DisplayLayout.Override.AllowAddNew = AllowAddNew.FixedAddRowOnTop
             utg.ActiveCell = utg.Rows(utg.Rows.Count - 1).Cells(sCellName)
@@ -1453,7 +1453,7 @@ Public Class ObjUtils
                 stxt = CType(CType(lst(i), ObjUtils).getObject, UltraTextEditor)
 
                 If CType(lst(i), ObjUtils).getTypeCheck() = _Ma Then
-                    If checkInputSpecChar(stxt.Text, CType(lst(i), ObjUtils).getsMess) Then
+                    If CType(lst(i), ObjUtils).checkInputSpecChar(stxt.Text, CType(lst(i), ObjUtils).getsMess) Then
                         Return False
                     End If
                 End If
@@ -1472,7 +1472,7 @@ Public Class ObjUtils
                 ntxt = CType(CType(lst(i), ObjUtils).getObject, UltraNumericEditor)
 
                 If CType(lst(i), ObjUtils).getTypeCheck() = _Ma Then
-                    If (checkInputSpecChar(ntxt.Text, CType(lst(i), ObjUtils).getsMess)) Then
+                    If (CType(lst(i), ObjUtils).checkInputSpecChar(ntxt.Text, CType(lst(i), ObjUtils).getsMess)) Then
                         Return False
                     End If
                 End If
@@ -1490,16 +1490,16 @@ Public Class ObjUtils
 
             If CType(lst(i), ObjUtils).getObjectType = _UltraCombo Then
                 cbo = CType(CType(lst(i), ObjUtils).getObject, UltraCombo)
-                ' Only the _String type is validated for a combo. The text must be non-empty. It
-                ' must also equal, ignoring case, the ValueMember column of some row in the table
-                ' given to the constructor. The combo's Text is compared, not its Value.
+                ' Only the _String type is validated for a combo. The text must be non-empty. The
+                ' combo's Value must also equal, ignoring case, the ValueMember column of some row in
+                ' the table given to the constructor.
                 If CType(lst(i), ObjUtils).getTypeCheck() = _String Then
                     If cbo.Text = " " Or IsDBNull(cbo.Text) Or cbo.Text = "" Then
                         MessageBox.Show("'" & CType(lst(i), ObjUtils).getsMess & "' không thể rỗng !", m_sTieuDe, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         cbo.Focus()
                         Return False
                     End If
-                    If Not getKiemTraItemTrongDatatable(CType(lst(i), ObjUtils).getObj_datatable(), cbo.Text, cbo.ValueMember) Then
+                    If Not getKiemTraItemTrongDatatable(CType(lst(i), ObjUtils).getObj_datatable(), Convert.ToString(cbo.Value), cbo.ValueMember) Then
                         MessageBox.Show("'" & CType(lst(i), ObjUtils).getsMess & "' chưa có trong hệ thống !", m_sTieuDe, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         cbo.Focus()
                         Return False

@@ -91,11 +91,12 @@ Public Class ComboPrintLayoutTests
             .Columns("ma").Width = 37
         End With
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(IO.Path.GetFullPath("C:\test1.xml")))
-        IO.File.WriteAllText("C:\test1.xml", New String("x"c, 10000)) ' a longer earlier file: Save leaves its tail behind the layout
+        IO.File.WriteAllText("C:\test1.xml", New String("x"c, 10000)) ' a longer earlier file, which Save replaces whole
         Try
             Using f As New Form21(New IUltraDropDown, source, bs, t, Nothing)
                 f.Show()
                 CType(f.Controls("Button1"), Button).PerformClick()
+                Assert.DoesNotContain("xxx", IO.File.ReadAllText("C:\test1.xml"))
                 CType(f.Controls("Button2"), Button).PerformClick()
                 Dim cols = CType(f.Controls("IUltraGrid1"), IUltraGrid).DisplayLayout.Bands(0).Columns
                 Assert.True(cols("ghichu").Hidden)

@@ -47,6 +47,8 @@ Public Class Forms2Tests
         AddThu(ma, "t")
         Using answer As New MessageBoxAnswer(DialogResult.Yes), f As Form15 = CType(MoForm("Form15"), Form15)
             ' The tbl_test grid's designer hides ten and ngay; Nhập nhanh's shipped layout (xml\tbl_test.xml) shows them.
+            ' setThemUltraGrid keeps the editor where the designer put it (693, 29 before the form's font scaling).
+            Assert.True(f.Tbl_test_logIUltraComBoEditor.Left >= 693 AndAlso f.Tbl_test_logIUltraComBoEditor.TabIndex = 11)
             Menu(f.Tbl_testIUltraGrid, "NhapNhanh")
             Assert.False(f.Tbl_testIUltraGrid.DisplayLayout.Bands(0).Columns("ten").Hidden OrElse f.Tbl_testIUltraGrid.DisplayLayout.Bands(0).Columns("ngay").Hidden)
             Menu(f.Tbl_testIUltraGrid, "TaoMoi")
@@ -170,6 +172,20 @@ Public Class Forms2Tests
             Assert.True(g2.ActiveCell.IsInEditMode)
             Assert.Empty(answer.Texts)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Form25SaveWritesTheEditsOfBothGrids()
+        Dim ma As String = NewMa()
+        AddThu(ma, "t") : AddTests(ma, "x")
+        Using answer As New MessageBoxAnswer(DialogResult.Yes), f As Form25 = CType(MoForm("Form25"), Form25)
+            For Each g As IUltraGrid In {f.Tbl_testIUltraGrid, f.DmkhachhangIUltraGrid}
+                g.ActiveCell = Shown(g, ma).Cells("ten")
+                Enter(g, "sửa")
+            Next
+            f.DmkhachhangBindingNavigatorSaveItem.PerformClick()
+        End Using
+        Assert.Equal({"sửa", "sửa"}, {Db("tbl_test", ma).Single()("ten"), Db("tbl_thu", ma).Single()("ten")})
     End Sub
 End Class
 End Namespace

@@ -79,6 +79,7 @@ Public Class IUltraGridTests
             Find(Of TextBox)(f, "Filter_ten").Text = "dòng " & ma
             Dim shown As UltraGridRow = g.Rows.Cast(Of UltraGridRow).Single(Function(r) Not r.IsFilteredOut)
             Assert.Equal(ma, shown.Cells("ma").Value)
+            Assert.Equal("", CType(shown.ListObject, DataRowView).Row.RowError)
 
             g.getSua()
             g.ActiveRow = shown
@@ -153,6 +154,7 @@ Public Class IUltraGridTests
             Dim g As IUltraGrid = Show(f)
             Dim old As DataRowView = g.Rows.Cast(Of UltraGridRow).Single(Function(r) ma.Equals(r.Cells("ma").Value)).ListObject
             Assert.Equal("Ô dữ liệu bị lỗi", old.Row.GetColumnError("ghichu"))
+            Assert.Equal("Dòng dữ liệu bị lỗi", old.Row.RowError)
             g.setThemCotUnique("ten")
             g.getTaoMoi()
             Type(f, "zzz" & ma) : Key(f, Keys.Enter)
@@ -183,6 +185,15 @@ Public Class IUltraGridTests
             Assert.True(g.Rows.Cast(Of UltraGridRow).Single(Function(r) ("khác " & ma).Equals(r.Cells("ten").Value)).IsFilteredOut)
             Dim dt As DataTable = g.getDatatableTuIUltraGrid()
             Assert.Equal({"lọc " & ma & " 1", "lọc " & ma & " 2"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("ten")).OrderBy(Function(t) t))
+            ' A Boolean column, an integer and an empty date are copied too, each under its own name.
+            Dim tb As New DataTable
+            tb.Columns.Add("xong", GetType(Boolean)) : tb.Columns.Add("so", GetType(Integer)) : tb.Columns.Add("ngay", GetType(Date)) : tb.Columns.Add("ten")
+            tb.Rows.Add(True, 5, DBNull.Value, "t")
+            Using g2 As New IUltraGrid With {.DataSource = tb}
+                f.Controls.Add(g2)
+                Dim copy As DataRow = g2.getDatatableTuIUltraGrid().Rows(0)
+                Assert.Equal({5, DBNull.Value, "t"}, {copy("so"), copy("ngay"), copy("ten")})
+            End Using
             Find(Of TextBox)(f, "Filter_ten").Text = ""
             Assert.DoesNotContain(g.Rows.Cast(Of UltraGridRow), Function(r) r.IsFilteredOut)
         End Using
