@@ -46,9 +46,9 @@ Public Class Forms2Tests
         Dim ma As String = NewMa()
         AddThu(ma, "t")
         Using answer As New MessageBoxAnswer(DialogResult.Yes), f As Form15 = CType(MoForm("Form15"), Form15)
-            ' The tbl_test grid's designer hides ten and ngay; Nhập nhanh's shipped layout (xml\tbl_test.xml) shows them.
             ' setThemUltraGrid keeps the editor where the designer put it (693, 29 before the form's font scaling).
             Assert.True(f.Tbl_test_logIUltraComBoEditor.Left >= 693 AndAlso f.Tbl_test_logIUltraComBoEditor.TabIndex = 11)
+            ' The tbl_test grid's designer hides ten and ngay; Nhập nhanh's shipped layout (xml\tbl_test.xml) shows them.
             Menu(f.Tbl_testIUltraGrid, "NhapNhanh")
             Assert.False(f.Tbl_testIUltraGrid.DisplayLayout.Bands(0).Columns("ten").Hidden OrElse f.Tbl_testIUltraGrid.DisplayLayout.Bands(0).Columns("ngay").Hidden)
             Menu(f.Tbl_testIUltraGrid, "TaoMoi")
