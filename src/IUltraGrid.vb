@@ -802,12 +802,12 @@ Partial Public Class IUltraGrid
                 ' 0 of the list as currently shown, which may be a quick-search view, is selected.
                 ' After that the full table is put back as the list source. An error in one entry,
                 ' such as an empty list with no row 0, skips only that entry.
-                For i As Integer = 0 To obj.getListObjUtilsect.Count - 1
+                For i As Integer = 0 To obj.getListObject.Count - 1
                     Try
-                        If CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
-                            Dim sCell As String = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getCell)
-                            Dim obj_UltraDropDown As IUltraDropDown = CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObject
-                            Dim data As DataTable = CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObj_datatable
+                        If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                            Dim sCell As String = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
+                            Dim obj_UltraDropDown As IUltraDropDown = CType(obj.getListObject.Item(i), ObjUtils).getObject
+                            Dim data As DataTable = CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable
                             If Me.ActiveCell.Column.Key = sCell Then
                                 If Not obj.getKiemTraItemTrongDatatable(data, Me.ActiveCell.Text, obj_UltraDropDown.ValueMember) And Not obj.getKiemTraItemTrongDatatable(data, Me.ActiveCell.Text, obj_UltraDropDown.DisplayMember) Then
                                     obj_UltraDropDown.SelectedRow = obj_UltraDropDown.Rows(0)
@@ -904,10 +904,10 @@ Partial Public Class IUltraGrid
     ''' <returns>true nếu có ,false nếu ngược lại</returns>
     ''' <remarks>hỗ trợ cho việc phím lên/xuống</remarks>
     Private Function getKiemTraCellCoDropDown() As Boolean
-        For i As Integer = 0 To obj.getListObjUtilsect.Count - 1
+        For i As Integer = 0 To obj.getListObject.Count - 1
             Try
-                If CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
-                    Dim sCell As String = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getCell)
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                    Dim sCell As String = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     If Me.ActiveCell.Column.Key = sCell Then
                         Return True
                     End If
@@ -957,12 +957,12 @@ Partial Public Class IUltraGrid
     ''' </summary>
     Private Sub IUltraGrid_BeforeExitEditMode(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeExitEditModeEventArgs) Handles Me.BeforeExitEditMode
         Dim H As String = Me.ActiveCell.Column.Header.Caption
-        For i As Integer = 0 To obj.getListObjUtilsect.Count - 1
+        For i As Integer = 0 To obj.getListObject.Count - 1
             Try
-                If CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
-                    Dim sCell As String = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getCell)
-                    Dim ssKey As Object = CType(CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObject, UltraDropDown).ValueMember
-                    Dim dt_Input As DataTable = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObj_datatable)
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                    Dim sCell As String = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
+                    Dim ssKey As Object = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, UltraDropDown).ValueMember
+                    Dim dt_Input As DataTable = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
                     If Me.ActiveCell.Column.Key = sCell Then
                         If Not obj.getKiemTraItemTrongDatatable(dt_Input, Me.ActiveRow.Cells(sCell).Value, ssKey) And Me.ActiveRow.Cells(sCell).IsActiveCell Then
                             MessageBox.Show("'" & H & "' không đúng , bạn phải chọn giá trị khác !!!", m_sTieuDe, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1292,13 +1292,13 @@ Partial Public Class IUltraGrid
                 End If
 
 
-                For i As Integer = 0 To obj.getListObjUtilsect.Count - 1
+                For i As Integer = 0 To obj.getListObject.Count - 1
 
                     Try
-                        If CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
-                            Dim sCell As String = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getCell)
-                            Dim ssKey As Object = CType(CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObject, UltraDropDown).ValueMember
-                            Dim dt_Input As DataTable = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObj_datatable)
+                        If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                            Dim sCell As String = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
+                            Dim ssKey As Object = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, UltraDropDown).ValueMember
+                            Dim dt_Input As DataTable = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
                             If sCotKey = sCell Then
                                 If Not obj.getKiemTraItemTrongDatatable(dt_Input, ugrid.ActiveRow.Cells(sCotKey).Value, ssKey) And ugrid.ActiveRow.Cells(sCotKey).IsActiveCell Then
                                     MessageBox.Show("'" & sCotHead & "' không đúng , bạn phải chọn giá trị khác !!!", m_sTieuDe, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1333,12 +1333,12 @@ Partial Public Class IUltraGrid
                 sCotTenHead = c.Header.Caption
 
             End If
-            For j As Integer = 0 To obj.getListObjUtilsect.Count - 1
+            For j As Integer = 0 To obj.getListObject.Count - 1
                 Try
-                    If CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObjectType = "UltraDropDown" Then
-                        Dim sCell As String = (CType(obj.getListObjUtilsect.Item(j), ObjUtils).getCell)
-                        Dim ssKey As Object = CType(CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObject, UltraDropDown).ValueMember
-                        Dim dt_Input As DataTable = (CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObj_datatable)
+                    If CType(obj.getListObject.Item(j), ObjUtils).getObjectType = "UltraDropDown" Then
+                        Dim sCell As String = (CType(obj.getListObject.Item(j), ObjUtils).getCell)
+                        Dim ssKey As Object = CType(CType(obj.getListObject.Item(j), ObjUtils).getObject, UltraDropDown).ValueMember
+                        Dim dt_Input As DataTable = (CType(obj.getListObject.Item(j), ObjUtils).getObj_datatable)
                         If c.Key = sCell Then
                             If Not obj.getKiemTraItemTrongDatatable(dt_Input, Me.ActiveRow.Cells(c.Key).Value, ssKey) And Me.ActiveRow.Cells(c.Key).IsActiveCell Then
                                 MessageBox.Show("'" & sCotTenHead & "' không đúng , bạn phải chọn giá trị khác !!!", m_sTieuDe, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1467,15 +1467,15 @@ Partial Public Class IUltraGrid
         Dim dt_Input As DataTable
         Dim cellColumnError As String
         If Not ugrid.ActiveRow.Index = -1 Then
-            For i As Integer = 0 To obj.getListObjUtilsect.Count - 1
-                If CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
-                    cellColumnError = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getCell)
-                    dt_Input = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObj_datatable)
+            For i As Integer = 0 To obj.getListObject.Count - 1
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                    cellColumnError = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
+                    dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
                     If ugrid.ActiveRow.Cells.Exists(cellColumnError) Then
                         If ugrid.ActiveRow.Cells(cellColumnError).IsActiveCell Then
 
                             If ugrid.PerformAction(UltraGridAction.EnterEditModeAndDropdown) Then
-                                Dim idd As IUltraDropDown = CType(CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObject, IUltraDropDown)
+                                Dim idd As IUltraDropDown = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, IUltraDropDown)
                                 idd.DataSource = dt_Input
                                 udd = idd
                             End If
@@ -1533,11 +1533,11 @@ Partial Public Class IUltraGrid
             Dim dt_Input As DataTable
             Dim sCell As String
             Dim ugrid As IUltraGrid = CType(sender, IUltraGrid)
-            For i As Integer = 0 To obj.getListObjUtilsect.Count - 1
-                dt_Input = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObj_datatable)
+            For i As Integer = 0 To obj.getListObject.Count - 1
+                dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
 
-                If CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
-                    sCell = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getCell)
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                    sCell = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     If ugrid.ActiveRow.Cells.Exists(sCell) Then
                         ' While the list is closed, every text change commits the row to the data
                         ' source. No commit happens while the list is dropped down.
@@ -1549,7 +1549,7 @@ Partial Public Class IUltraGrid
                         ' Filtering runs only when the last KeyDown returned True, so stepping
                         ' with Up or Down leaves the list as it is.
                         If ugrid.ActiveRow.Cells(sCell).IsActiveCell And KeyDownFlag = True Then
-                            Dim udd1 As UltraDropDown = CType(CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObject, UltraDropDown)
+                            Dim udd1 As UltraDropDown = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, UltraDropDown)
                             setUltraDropDownTimKiemNhanh(dt_Input, udd1, ugrid.ActiveRow.Cells(sCell).Text.Trim.ToString)
                         End If
                     End If
@@ -1654,12 +1654,12 @@ Partial Public Class IUltraGrid
             ' This local udd hides the field of the same name; the field is not touched here.
             Dim udd As UltraDropDown
             Dim ht As Hashtable
-            For i As Integer = 0 To obj.getListObjUtilsect.Count - 1
-                dt_Input = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObj_datatable)
-                If CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
-                    cellColumnError = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getCell)
-                    udd = CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObject
-                    ht = CType(obj.getListObjUtilsect.Item(i), ObjUtils).getHashTable
+            For i As Integer = 0 To obj.getListObject.Count - 1
+                dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                    cellColumnError = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
+                    udd = CType(obj.getListObject.Item(i), ObjUtils).getObject
+                    ht = CType(obj.getListObject.Item(i), ObjUtils).getHashTable
                     If Me.ActiveRow.Cells(cellColumnError).IsActiveCell Then
                         If ht Is Nothing = False Then
                             Dim myHashEnumerator As IDictionaryEnumerator = ht.GetEnumerator()
@@ -2358,11 +2358,11 @@ Partial Public Class IUltraGrid
             Dim dt_Input As DataTable
             Dim sCell As String
             Dim ugrid As IUltraGrid = Me
-            For i As Integer = 0 To obj.getListObjUtilsect.Count - 1
-                dt_Input = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObj_datatable)
+            For i As Integer = 0 To obj.getListObject.Count - 1
+                dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
 
-                If CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
-                    sCell = (CType(obj.getListObjUtilsect.Item(i), ObjUtils).getCell)
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                    sCell = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     If ugrid.ActiveRow.Cells.Exists(sCell) Then
                         If ugrid.ActiveRow.Cells(sCell).IsActiveCell And ugrid.ActiveRow.Cells(sCell).DroppedDown = False Then
                             '' xử lý ở đây được với việc không lưu trùng dữ liệu trên 1 hàng
@@ -2370,7 +2370,7 @@ Partial Public Class IUltraGrid
                         End If
 
                         If ugrid.ActiveRow.Cells(sCell).IsActiveCell And KeyDownFlag = True Then
-                            Dim udd1 As UltraDropDown = CType(CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObject, UltraDropDown)
+                            Dim udd1 As UltraDropDown = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, UltraDropDown)
                             setUltraDropDownTimKiemNhanh(dt_Input, udd1, ugrid.ActiveRow.Cells(sCell).Text.Trim.ToString)
                         End If
                     End If

@@ -523,13 +523,13 @@ Module M_Ultragrid
     ''' auto-complete on that band-0 column, and opens the list if it is closed.
     ''' </summary>
     Public Sub setUltraGridClickCell(ByVal e As Infragistics.Win.UltraWinGrid.ClickCellEventArgs, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal obj As ObjUtils)
-        For index As Integer = 0 To obj.getListObjUtilsect.Count - 1
-            Dim dt As DataTable = CType(obj.getListObjUtilsect.Item(index), ObjUtils).getObj_datatable
-            If CType(obj.getListObjUtilsect.Item(index), ObjUtils).getObjectType = "UltraDropDown" Then
-                Dim cell As String = CType(obj.getListObjUtilsect.Item(index), ObjUtils).getCell
+        For index As Integer = 0 To obj.getListObject.Count - 1
+            Dim dt As DataTable = CType(obj.getListObject.Item(index), ObjUtils).getObj_datatable
+            If CType(obj.getListObject.Item(index), ObjUtils).getObjectType = "UltraDropDown" Then
+                Dim cell As String = CType(obj.getListObject.Item(index), ObjUtils).getCell
                 If utg.ActiveRow.Cells.Exists(cell) Then
                     If utg.ActiveRow.Cells(cell).IsActiveCell Then
-                        Dim udd As Infragistics.Win.UltraWinGrid.UltraDropDown = CType(obj.getListObjUtilsect.Item(index), ObjUtils).getObject
+                        Dim udd As Infragistics.Win.UltraWinGrid.UltraDropDown = CType(obj.getListObject.Item(index), ObjUtils).getObject
                         udd.DataSource = dt
                         utg.DisplayLayout.Bands(0).Columns(cell).AutoCompleteMode = Infragistics.Win.AutoCompleteMode.None
                         If Not utg.ActiveRow.Cells(cell).DroppedDown Then
@@ -545,16 +545,16 @@ Module M_Ultragrid
     ''' filters the list by the cell's current text, turning off band-0 auto-complete first.
     ''' </summary>
     Public Sub setUltraGridCellChange(ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs, ByVal obj As ObjUtils, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal flagKeyDown As Boolean)
-        For index As Integer = 0 To obj.getListObjUtilsect.Count - 1
-            Dim dt As DataTable = CType(obj.getListObjUtilsect.Item(index), ObjUtils).getObj_datatable
-            If CType(obj.getListObjUtilsect.Item(index), ObjUtils).getObjectType = "UltraDropDown" Then
-                Dim cell As String = CType(obj.getListObjUtilsect.Item(index), ObjUtils).getCell
+        For index As Integer = 0 To obj.getListObject.Count - 1
+            Dim dt As DataTable = CType(obj.getListObject.Item(index), ObjUtils).getObj_datatable
+            If CType(obj.getListObject.Item(index), ObjUtils).getObjectType = "UltraDropDown" Then
+                Dim cell As String = CType(obj.getListObject.Item(index), ObjUtils).getCell
                 If utg.ActiveRow.Cells.Exists(cell) Then
                     If utg.ActiveRow.Cells(cell).IsActiveCell And Not utg.ActiveRow.Cells(cell).DroppedDown Then
                         utg.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ToggleDropdown)
                     End If
                     If utg.ActiveRow.Cells(cell).IsActiveCell And flagKeyDown = True Then
-                        Dim udd As Infragistics.Win.UltraWinGrid.UltraDropDown = CType(obj.getListObjUtilsect.Item(index), ObjUtils).getObject
+                        Dim udd As Infragistics.Win.UltraWinGrid.UltraDropDown = CType(obj.getListObject.Item(index), ObjUtils).getObject
                         utg.DisplayLayout.Bands(0).Columns(cell).AutoCompleteMode = Infragistics.Win.AutoCompleteMode.None
                         setUltraDropDownTimKiemNhanh(dt, udd, utg.ActiveRow.Cells(cell).Text.Trim.ToString)
                     End If
@@ -848,14 +848,14 @@ Module M_Ultragrid
 
                                 End Try
                             End If
-                            For j = 0 To obj.getListObjUtilsect.Count - 1
+                            For j = 0 To obj.getListObject.Count - 1
                                 ' Any exception in the lookup check, such as CStr on a DBNull
                                 ' value, ends the method without cancelling, so the cell is left.
                                 Try
-                                    If CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObjectType = "UltraDropDown" Then
-                                        Dim tencot As String = CType(obj.getListObjUtilsect.Item(j), ObjUtils).getCell
-                                        Dim value As Object = CType(CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObject, Infragistics.Win.UltraWinGrid.UltraDropDown).ValueMember
-                                        Dim dt1 As DataTable = CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObj_datatable
+                                    If CType(obj.getListObject.Item(j), ObjUtils).getObjectType = "UltraDropDown" Then
+                                        Dim tencot As String = CType(obj.getListObject.Item(j), ObjUtils).getCell
+                                        Dim value As Object = CType(CType(obj.getListObject.Item(j), ObjUtils).getObject, Infragistics.Win.UltraWinGrid.UltraDropDown).ValueMember
+                                        Dim dt1 As DataTable = CType(obj.getListObject.Item(j), ObjUtils).getObj_datatable
                                         If stencot = tencot Then
                                             ' The value is looked up in the drop-down's table
                                             ' under its ValueMember column.
@@ -945,12 +945,12 @@ Module M_Ultragrid
                                         Exit Sub
                                     End If
                                 End If
-                                For j = 0 To obj.getListObjUtilsect.Count - 1
+                                For j = 0 To obj.getListObject.Count - 1
                                     Try
-                                        If CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObjectType = "UltraDropDown" Then
-                                            Dim tencot As String = CType(obj.getListObjUtilsect.Item(j), ObjUtils).getCell
-                                            Dim value As Object = CType(CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObject, Infragistics.Win.UltraWinGrid.UltraDropDown).ValueMember
-                                            Dim dt1 As DataTable = CType(obj.getListObjUtilsect.Item(j), ObjUtils).getObj_datatable
+                                        If CType(obj.getListObject.Item(j), ObjUtils).getObjectType = "UltraDropDown" Then
+                                            Dim tencot As String = CType(obj.getListObject.Item(j), ObjUtils).getCell
+                                            Dim value As Object = CType(CType(obj.getListObject.Item(j), ObjUtils).getObject, Infragistics.Win.UltraWinGrid.UltraDropDown).ValueMember
+                                            Dim dt1 As DataTable = CType(obj.getListObject.Item(j), ObjUtils).getObj_datatable
                                             If stencot = tencot Then
                                                 ' Here the lookup check also needs the cell to be
                                                 ' active.
@@ -1063,14 +1063,14 @@ Module M_Ultragrid
     ''' </summary>
     Public Sub setUltraGrid_AfterCellActivate(ByVal sender As Object, ByVal e As System.EventArgs, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal obj As ObjUtils)
         If Not utg.ActiveRow.Index = -1 Then
-            For i As Integer = 0 To obj.getListObjUtilsect.Count - 1
-                If CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
-                    Dim cell As String = CType(obj.getListObjUtilsect.Item(i), ObjUtils).getCell
-                    Dim dt As DataTable = CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObj_datatable
+            For i As Integer = 0 To obj.getListObject.Count - 1
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                    Dim cell As String = CType(obj.getListObject.Item(i), ObjUtils).getCell
+                    Dim dt As DataTable = CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable
                     If utg.ActiveRow.Cells.Exists(cell) Then
                         If utg.ActiveRow.Cells(cell).IsActiveCell Then
                             utg.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.ToggleDropdown)
-                            Dim udd As Infragistics.Win.UltraWinGrid.UltraDropDown = CType(obj.getListObjUtilsect.Item(i), ObjUtils).getObject
+                            Dim udd As Infragistics.Win.UltraWinGrid.UltraDropDown = CType(obj.getListObject.Item(i), ObjUtils).getObject
                             udd.DataSource = dt
                         End If
                     End If

@@ -327,7 +327,7 @@ Public Class ObjUtils
     Public Sub addObject(ByVal obj As ObjUtils)
         lst.Add(obj)
     End Sub
-    Public Function getListObjUtilsect() As ArrayList
+    Public Function getListObject() As ArrayList
         Return lst
     End Function
     Public Function getDefault() As String
