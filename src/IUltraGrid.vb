@@ -156,14 +156,14 @@ Partial Public Class IUltraGrid
             dt = dtFilter
             For i As Integer = 0 To Me.DisplayLayout.Bands(0).Columns.Count - 1
                 If Me.DisplayLayout.Bands(0).Columns(i).ValueList Is iudd Then
-                    obj.addObject(New ObjUtils(CType(iudd, UltraDropDown), Me.DisplayLayout.Bands(0).Columns(i).Key, dtFilter, "None"))
+                    obj.addObject(New ObjUtils(CType(iudd, UltraDropDown), Me.DisplayLayout.Bands(0).Columns(i).Key, dtFilter, ObjUtils._None))
                     Exit For
                 End If
             Next
         Else
             For i As Integer = 0 To Me.DisplayLayout.Bands(0).Columns.Count - 1
                 If Me.DisplayLayout.Bands(0).Columns(i).ValueList Is iudd Then
-                    obj.addObject(New ObjUtils(CType(iudd, UltraDropDown), Me.DisplayLayout.Bands(0).Columns(i).Key, dt, "None"))
+                    obj.addObject(New ObjUtils(CType(iudd, UltraDropDown), Me.DisplayLayout.Bands(0).Columns(i).Key, dt, ObjUtils._None))
                     Exit Sub
                 End If
             Next
@@ -804,7 +804,7 @@ Partial Public Class IUltraGrid
                 ' such as an empty list with no row 0, skips only that entry.
                 For i As Integer = 0 To obj.getListObject.Count - 1
                     Try
-                        If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                        If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                             Dim sCell As String = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                             Dim obj_UltraDropDown As IUltraDropDown = CType(obj.getListObject.Item(i), ObjUtils).getObject
                             Dim data As DataTable = CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable
@@ -906,7 +906,7 @@ Partial Public Class IUltraGrid
     Private Function getKiemTraCellCoDropDown() As Boolean
         For i As Integer = 0 To obj.getListObject.Count - 1
             Try
-                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                     Dim sCell As String = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     If Me.ActiveCell.Column.Key = sCell Then
                         Return True
@@ -959,7 +959,7 @@ Partial Public Class IUltraGrid
         Dim H As String = Me.ActiveCell.Column.Header.Caption
         For i As Integer = 0 To obj.getListObject.Count - 1
             Try
-                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                     Dim sCell As String = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     Dim ssKey As Object = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, UltraDropDown).ValueMember
                     Dim dt_Input As DataTable = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
@@ -1295,7 +1295,7 @@ Partial Public Class IUltraGrid
                 For i As Integer = 0 To obj.getListObject.Count - 1
 
                     Try
-                        If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                        If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                             Dim sCell As String = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                             Dim ssKey As Object = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, UltraDropDown).ValueMember
                             Dim dt_Input As DataTable = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
@@ -1335,7 +1335,7 @@ Partial Public Class IUltraGrid
             End If
             For j As Integer = 0 To obj.getListObject.Count - 1
                 Try
-                    If CType(obj.getListObject.Item(j), ObjUtils).getObjectType = "UltraDropDown" Then
+                    If CType(obj.getListObject.Item(j), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                         Dim sCell As String = (CType(obj.getListObject.Item(j), ObjUtils).getCell)
                         Dim ssKey As Object = CType(CType(obj.getListObject.Item(j), ObjUtils).getObject, UltraDropDown).ValueMember
                         Dim dt_Input As DataTable = (CType(obj.getListObject.Item(j), ObjUtils).getObj_datatable)
@@ -1468,7 +1468,7 @@ Partial Public Class IUltraGrid
         Dim cellColumnError As String
         If Not ugrid.ActiveRow.Index = -1 Then
             For i As Integer = 0 To obj.getListObject.Count - 1
-                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                     cellColumnError = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
                     If ugrid.ActiveRow.Cells.Exists(cellColumnError) Then
@@ -1536,7 +1536,7 @@ Partial Public Class IUltraGrid
             For i As Integer = 0 To obj.getListObject.Count - 1
                 dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
 
-                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                     sCell = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     If ugrid.ActiveRow.Cells.Exists(sCell) Then
                         ' While the list is closed, every text change commits the row to the data
@@ -1656,7 +1656,7 @@ Partial Public Class IUltraGrid
             Dim ht As Hashtable
             For i As Integer = 0 To obj.getListObject.Count - 1
                 dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
-                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                     cellColumnError = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     udd = CType(obj.getListObject.Item(i), ObjUtils).getObject
                     ht = CType(obj.getListObject.Item(i), ObjUtils).getHashTable
@@ -2361,7 +2361,7 @@ Partial Public Class IUltraGrid
             For i As Integer = 0 To obj.getListObject.Count - 1
                 dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
 
-                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                     sCell = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     If ugrid.ActiveRow.Cells.Exists(sCell) Then
                         If ugrid.ActiveRow.Cells(sCell).IsActiveCell And ugrid.ActiveRow.Cells(sCell).DroppedDown = False Then

@@ -525,7 +525,7 @@ Module M_Ultragrid
     Public Sub setUltraGridClickCell(ByVal e As Infragistics.Win.UltraWinGrid.ClickCellEventArgs, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal obj As ObjUtils)
         For index As Integer = 0 To obj.getListObject.Count - 1
             Dim dt As DataTable = CType(obj.getListObject.Item(index), ObjUtils).getObj_datatable
-            If CType(obj.getListObject.Item(index), ObjUtils).getObjectType = "UltraDropDown" Then
+            If CType(obj.getListObject.Item(index), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                 Dim cell As String = CType(obj.getListObject.Item(index), ObjUtils).getCell
                 If utg.ActiveRow.Cells.Exists(cell) Then
                     If utg.ActiveRow.Cells(cell).IsActiveCell Then
@@ -547,7 +547,7 @@ Module M_Ultragrid
     Public Sub setUltraGridCellChange(ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs, ByVal obj As ObjUtils, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal flagKeyDown As Boolean)
         For index As Integer = 0 To obj.getListObject.Count - 1
             Dim dt As DataTable = CType(obj.getListObject.Item(index), ObjUtils).getObj_datatable
-            If CType(obj.getListObject.Item(index), ObjUtils).getObjectType = "UltraDropDown" Then
+            If CType(obj.getListObject.Item(index), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                 Dim cell As String = CType(obj.getListObject.Item(index), ObjUtils).getCell
                 If utg.ActiveRow.Cells.Exists(cell) Then
                     If utg.ActiveRow.Cells(cell).IsActiveCell And Not utg.ActiveRow.Cells(cell).DroppedDown Then
@@ -852,7 +852,7 @@ Module M_Ultragrid
                                 ' Any exception in the lookup check, such as CStr on a DBNull
                                 ' value, ends the method without cancelling, so the cell is left.
                                 Try
-                                    If CType(obj.getListObject.Item(j), ObjUtils).getObjectType = "UltraDropDown" Then
+                                    If CType(obj.getListObject.Item(j), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                                         Dim tencot As String = CType(obj.getListObject.Item(j), ObjUtils).getCell
                                         Dim value As Object = CType(CType(obj.getListObject.Item(j), ObjUtils).getObject, Infragistics.Win.UltraWinGrid.UltraDropDown).ValueMember
                                         Dim dt1 As DataTable = CType(obj.getListObject.Item(j), ObjUtils).getObj_datatable
@@ -947,7 +947,7 @@ Module M_Ultragrid
                                 End If
                                 For j = 0 To obj.getListObject.Count - 1
                                     Try
-                                        If CType(obj.getListObject.Item(j), ObjUtils).getObjectType = "UltraDropDown" Then
+                                        If CType(obj.getListObject.Item(j), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                                             Dim tencot As String = CType(obj.getListObject.Item(j), ObjUtils).getCell
                                             Dim value As Object = CType(CType(obj.getListObject.Item(j), ObjUtils).getObject, Infragistics.Win.UltraWinGrid.UltraDropDown).ValueMember
                                             Dim dt1 As DataTable = CType(obj.getListObject.Item(j), ObjUtils).getObj_datatable
@@ -1064,7 +1064,7 @@ Module M_Ultragrid
     Public Sub setUltraGrid_AfterCellActivate(ByVal sender As Object, ByVal e As System.EventArgs, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal obj As ObjUtils)
         If Not utg.ActiveRow.Index = -1 Then
             For i As Integer = 0 To obj.getListObject.Count - 1
-                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = "UltraDropDown" Then
+                If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
                     Dim cell As String = CType(obj.getListObject.Item(i), ObjUtils).getCell
                     Dim dt As DataTable = CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable
                     If utg.ActiveRow.Cells.Exists(cell) Then
