@@ -90,21 +90,21 @@ Public Class IUltraCombo
     ''' Returns whether the next TextChanged should filter. Enter always yields False, including the
     ''' path with no Return.
     ''' </summary>
-    Private Function getKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs, ByVal cboToggleDropDrown As Infragistics.Win.UltraWinGrid.UltraCombo) As Boolean
+    Private Function getKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs, ByVal cboToggleDropDown As Infragistics.Win.UltraWinGrid.UltraCombo) As Boolean
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Up Then
-            If Not cboToggleDropDrown.IsDroppedDown Then
-                cboToggleDropDrown.ToggleDropdown()
+            If Not cboToggleDropDown.IsDroppedDown Then
+                cboToggleDropDown.ToggleDropdown()
             End If
             Return False
         ElseIf e.KeyCode <> Keys.Enter Then
-            If Not cboToggleDropDrown.IsDroppedDown Then
-                cboToggleDropDrown.ToggleDropdown()
+            If Not cboToggleDropDown.IsDroppedDown Then
+                cboToggleDropDown.ToggleDropdown()
             End If
             Return True
         ElseIf e.KeyCode = Keys.Enter Then
             ' On Enter, text not found in the table's ValueMember column closes the list.
-            If Not M_Ultragrid.getKiemTraItemTrongDatatable(Me.dt, cboToggleDropDrown.Text, cboToggleDropDrown.ValueMember) Then
-                Call cboToggleDropDrown.PerformAction(Infragistics.Win.UltraWinGrid.UltraComboAction.CloseDropDown)
+            If Not M_Ultragrid.getKiemTraItemTrongDatatable(Me.dt, cboToggleDropDown.Text, cboToggleDropDown.ValueMember) Then
+                Call cboToggleDropDown.PerformAction(Infragistics.Win.UltraWinGrid.UltraComboAction.CloseDropDown)
                 Return False
             Else
             End If

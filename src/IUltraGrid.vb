@@ -19,7 +19,7 @@ Partial Public Class IUltraGrid
     ''' <summary>
     ''' Set only by setIUltraDropDownFilter and read by the two-argument setThemIUltraDropDown.
     ''' </summary>
-    Dim sColumFilter As String = Nothing
+    Dim sColumnFilter As String = Nothing
     Dim sValueFilter As String = Nothing
 
     Dim flagKeyShift As Boolean = False
@@ -135,7 +135,7 @@ Partial Public Class IUltraGrid
     Public Sub setIUltraDropDownFilter(ByVal iultradropdown As IUltraDropDown, ByVal tên_cột_filter As String, ByVal giá_trị_filter As String)
         ' Only stores the column and value for the next two-argument setThemIUltraDropDown call;
         ' nothing is reloaded here.
-        sColumFilter = tên_cột_filter
+        sColumnFilter = tên_cột_filter
         sValueFilter = giá_trị_filter
     End Sub
 
@@ -144,14 +144,14 @@ Partial Public Class IUltraGrid
         ' here clears it. Example: column "Group" with value "A'B" gives "Group ='A''B'". Only the
         ' matching rows are imported into the copy.
         Dim dtFilter As DataTable = dt.Clone
-        If Not sColumFilter Is Nothing Then
-            Dim dr() As DataRow = dt.Select(sColumFilter & " ='" & Replace(sValueFilter, "'", "''") & "'")
+        If Not sColumnFilter Is Nothing Then
+            Dim dr() As DataRow = dt.Select(sColumnFilter & " ='" & Replace(sValueFilter, "'", "''") & "'")
             For Each r As DataRow In dr
                 dtFilter.ImportRow(r)
             Next
         End If
 
-        If Not sColumFilter Is Nothing Then
+        If Not sColumnFilter Is Nothing Then
             ' The dropdown gets the filtered copy, not the original table.
             dt = dtFilter
             For i As Integer = 0 To Me.DisplayLayout.Bands(0).Columns.Count - 1
@@ -621,11 +621,11 @@ Partial Public Class IUltraGrid
     ''' </summary>
     ''' <remarks></remarks>
 
-    Public Sub setReadonly(ByVal isTRue As Boolean)
+    Public Sub setReadonly(ByVal isTrue As Boolean)
         ' Layout and band 0 are both set because a band-level Override takes precedence over the
         ' layout Override. flagReadOnly is what other grids read through getIsReadonly before a
         ' focus jump. Unlocking sets AllowAddNew to Yes, not TemplateOnBottom.
-        If isTRue Then
+        If isTrue Then
             Me.DisplayLayout.Override.AllowUpdate = DefaultableBoolean.False
             Me.DisplayLayout.Bands(0).Override.AllowUpdate = DefaultableBoolean.False
             Me.DisplayLayout.Override.AllowAddNew = AllowAddNew.No
@@ -956,7 +956,7 @@ Partial Public Class IUltraGrid
     ''' exception ends the scan and lets edit mode end.
     ''' </summary>
     Private Sub IUltraGrid_BeforeExitEditMode(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeExitEditModeEventArgs) Handles Me.BeforeExitEditMode
-        Dim H As String = Me.ActiveCell.Column.Header.Caption
+        Dim sCotHead As String = Me.ActiveCell.Column.Header.Caption
         For i As Integer = 0 To obj.getListObject.Count - 1
             Try
                 If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
@@ -965,7 +965,7 @@ Partial Public Class IUltraGrid
                     Dim dt_Input As DataTable = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
                     If Me.ActiveCell.Column.Key = sCell Then
                         If Not obj.getKiemTraItemTrongDatatable(dt_Input, Me.ActiveRow.Cells(sCell).Value, ssKey) And Me.ActiveRow.Cells(sCell).IsActiveCell Then
-                            MessageBox.Show("'" & H & "' không đúng , bạn phải chọn giá trị khác !!!", m_sTieuDe, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            MessageBox.Show("'" & sCotHead & "' không đúng , bạn phải chọn giá trị khác !!!", m_sTieuDe, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             e.Cancel = True
                             Exit Sub
                         End If
@@ -1250,7 +1250,7 @@ Partial Public Class IUltraGrid
         Dim ugrid As UltraGrid = CType(sender, UltraGrid)
         Dim sCotKey As String
         Dim sCotHead As String
-        Dim stenho As String
+        Dim cophepnull As String
         Dim ugrid_ugdc As UltraGridColumn
         ' Rows whose Index is -1 are not checked.
         If ugrid.ActiveRow.Index = -1 Then Exit Sub
@@ -1272,11 +1272,11 @@ Partial Public Class IUltraGrid
                 End If
 
             Else
-                stenho = dataTable.Columns(sCotKey).AllowDBNull.ToString
+                cophepnull = dataTable.Columns(sCotKey).AllowDBNull.ToString
                 ' AllowDBNull is read from dataTable as the text "True" or "False", so the test
                 ' compares strings.
-                If IsDBNull(ugrid.ActiveRow.Cells(sCotKey).Value) And stenho = "False" Then
-                    If IsDBNull(ugrid.ActiveRow.Cells(sCotKey).Value) And stenho = "False" Then
+                If IsDBNull(ugrid.ActiveRow.Cells(sCotKey).Value) And cophepnull = "False" Then
+                    If IsDBNull(ugrid.ActiveRow.Cells(sCotKey).Value) And cophepnull = "False" Then
                         MessageBox.Show("'" & sCotHead & "' không thể rỗng !!!", m_sTieuDe, MessageBoxButtons.OK, MessageBoxIcon.Error)
                         e.Cancel = True
                         Exit Sub
@@ -1465,14 +1465,14 @@ Partial Public Class IUltraGrid
         ' field udd then remembers that list.
         Dim ugrid As IUltraGrid = CType(sender, IUltraGrid)
         Dim dt_Input As DataTable
-        Dim cellColumnError As String
+        Dim sCell As String
         If Not ugrid.ActiveRow.Index = -1 Then
             For i As Integer = 0 To obj.getListObject.Count - 1
                 If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
-                    cellColumnError = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
+                    sCell = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
-                    If ugrid.ActiveRow.Cells.Exists(cellColumnError) Then
-                        If ugrid.ActiveRow.Cells(cellColumnError).IsActiveCell Then
+                    If ugrid.ActiveRow.Cells.Exists(sCell) Then
+                        If ugrid.ActiveRow.Cells(sCell).IsActiveCell Then
 
                             If ugrid.PerformAction(UltraGridAction.EnterEditModeAndDropdown) Then
                                 Dim idd As IUltraDropDown = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, IUltraDropDown)
@@ -1650,17 +1650,17 @@ Partial Public Class IUltraGrid
         If AfterCellListCloseUpOn Then
             Dim ugrid As IUltraGrid = CType(sender, IUltraGrid)
             Dim dt_Input As DataTable
-            Dim cellColumnError As String
+            Dim sCell As String
             ' This local udd hides the field of the same name; the field is not touched here.
             Dim udd As UltraDropDown
             Dim ht As Hashtable
             For i As Integer = 0 To obj.getListObject.Count - 1
                 dt_Input = (CType(obj.getListObject.Item(i), ObjUtils).getObj_datatable)
                 If CType(obj.getListObject.Item(i), ObjUtils).getObjectType = ObjUtils._UltraDropDown Then
-                    cellColumnError = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
+                    sCell = (CType(obj.getListObject.Item(i), ObjUtils).getCell)
                     udd = CType(obj.getListObject.Item(i), ObjUtils).getObject
                     ht = CType(obj.getListObject.Item(i), ObjUtils).getHashTable
-                    If Me.ActiveRow.Cells(cellColumnError).IsActiveCell Then
+                    If Me.ActiveRow.Cells(sCell).IsActiveCell Then
                         If ht Is Nothing = False Then
                             Dim myHashEnumerator As IDictionaryEnumerator = ht.GetEnumerator()
                             Dim myEntry As DictionaryEntry

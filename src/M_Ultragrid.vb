@@ -290,18 +290,18 @@ Module M_Ultragrid
         End If
     End Function
     '-----------------------------------Các phím nóng trên cbo Ultra thao tác nhanh-------------------------
-    Public Function getComboKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs, ByVal cboToggleDropDrown As Infragistics.Win.UltraWinGrid.UltraCombo, ByVal dt As DataTable) As Boolean
+    Public Function getComboKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs, ByVal cboToggleDropDown As Infragistics.Win.UltraWinGrid.UltraCombo, ByVal dt As DataTable) As Boolean
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Up Then
-            If Not cboToggleDropDrown.IsDroppedDown Then cboToggleDropDrown.ToggleDropdown()
+            If Not cboToggleDropDown.IsDroppedDown Then cboToggleDropDown.ToggleDropdown()
             Return False
         ElseIf e.KeyCode = Keys.Enter Then
-            If Not getKiemTraItemTrongDatatable(dt, cboToggleDropDrown.Text, cboToggleDropDrown.ValueMember) Then
-                cboToggleDropDrown.PerformAction(Infragistics.Win.UltraWinGrid.UltraComboAction.ExitEditMode)
+            If Not getKiemTraItemTrongDatatable(dt, cboToggleDropDown.Text, cboToggleDropDown.ValueMember) Then
+                cboToggleDropDown.PerformAction(Infragistics.Win.UltraWinGrid.UltraComboAction.ExitEditMode)
                 Return False
             End If
         End If
         If e.KeyCode <> Keys.Enter Then
-            If Not cboToggleDropDrown.IsDroppedDown Then cboToggleDropDrown.ToggleDropdown()
+            If Not cboToggleDropDown.IsDroppedDown Then cboToggleDropDown.ToggleDropdown()
             Return True
         Else
 
@@ -309,16 +309,16 @@ Module M_Ultragrid
     End Function
 
     ' neu phim chọn là up hoac down thì mở dropdown và trả về false khi đó datasource k thay đổi
-    Public Function getComboKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs, ByVal cboToggleDropDrown As Infragistics.Win.UltraWinGrid.UltraCombo) As Boolean
+    Public Function getComboKeyDown(ByVal e As System.Windows.Forms.KeyEventArgs, ByVal cboToggleDropDown As Infragistics.Win.UltraWinGrid.UltraCombo) As Boolean
         If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Up Then
-            If Not cboToggleDropDrown.IsDroppedDown Then cboToggleDropDrown.ToggleDropdown()
+            If Not cboToggleDropDown.IsDroppedDown Then cboToggleDropDown.ToggleDropdown()
             Return False
         ElseIf e.KeyCode = Keys.Enter Then
-            cboToggleDropDrown.PerformAction(Infragistics.Win.UltraWinGrid.UltraComboAction.ExitEditMode)
+            cboToggleDropDown.PerformAction(Infragistics.Win.UltraWinGrid.UltraComboAction.ExitEditMode)
         End If
 
         If e.KeyCode <> Keys.Enter Then
-            If Not cboToggleDropDrown.IsDroppedDown Then cboToggleDropDrown.ToggleDropdown()
+            If Not cboToggleDropDown.IsDroppedDown Then cboToggleDropDown.ToggleDropdown()
             Return True
         Else
 
@@ -639,7 +639,7 @@ Module M_Ultragrid
             stencot = column.ColumnName
             Dim loaidulieu As String = datatable.Columns.Item(stencot).DataType.ToString
             Dim cophepnull As String = datatable.Columns.Item(stencot).AllowDBNull.ToString
-            Dim duytnhat As String = datatable.Columns.Item(stencot).Unique.ToString
+            Dim duynhat As String = datatable.Columns.Item(stencot).Unique.ToString
             If loaidulieu = "System.String" Then
                 ' Or does not short-circuit, so Equals("") is also evaluated on DBNull.
                 ' DBNull.Equals("") is False, so only the IsDBNull part flags it.
@@ -685,7 +685,7 @@ Module M_Ultragrid
             stencot = column.ColumnName
             Dim loaidulieu As String = datatable.Columns.Item(stencot).DataType.ToString
             Dim cophepnull As String = datatable.Columns.Item(stencot).AllowDBNull.ToString
-            Dim duytnhat As String = datatable.Columns.Item(stencot).Unique.ToString
+            Dim duynhat As String = datatable.Columns.Item(stencot).Unique.ToString
             If loaidulieu = "System.String" Then
                 If IsDBNull(e.Row.Cells(stencot).Value) And cophepnull = "False" Then
                     rowError = "Dòng dữ liệu bị lỗi"
@@ -744,7 +744,7 @@ Module M_Ultragrid
             stencot = column.ColumnName
             Dim loaidulieu As String = datatable.Columns.Item(stencot).DataType.ToString
             Dim cophepnull As String = datatable.Columns.Item(stencot).AllowDBNull.ToString
-            Dim duytnhat As String = datatable.Columns.Item(stencot).Unique.ToString
+            Dim duynhat As String = datatable.Columns.Item(stencot).Unique.ToString
             If loaidulieu = "System.String" Then
                 If (IsDBNull(e.Row.Cells(stencot).Value) Or e.Row.Cells(stencot).Value.Equals("")) And cophepnull = "False" Then
                     rowError = "Dòng dữ liệu bị lỗi"
@@ -813,7 +813,7 @@ Module M_Ultragrid
                 Dim loaidulieu As String = dt.Columns.Item(stencot).DataType.ToString
                 'get cophepnull
                 Dim cophepnull As String = dt.Columns.Item(stencot).AllowDBNull.ToString
-                Dim duytnhat As String = dt.Columns.Item(stencot).Unique.ToString
+                Dim duynhat As String = dt.Columns.Item(stencot).Unique.ToString
                 For i As Integer = 0 To utg.ActiveRow.Band.Columns.Count - 1
                     Dim col As Infragistics.Win.UltraWinGrid.UltraGridColumn = utg.ActiveRow.Band.Columns.Item(i)
                     ' Every DataColumn must exist as a cell in the active row, or this lookup
@@ -833,7 +833,7 @@ Module M_Ultragrid
                             End If
                             'khac null
                             'kiem tra duy nhat
-                            If duytnhat = "True" Then
+                            If duynhat = "True" Then
                                 ' An exception during the duplicate scan is ignored and the
                                 ' remaining checks go on.
                                 Try
@@ -915,7 +915,7 @@ Module M_Ultragrid
                 Dim loaidulieu As String = dt.Columns.Item(stencot).DataType.ToString
                 'get cophepnull
                 Dim cophepnull As String = dt.Columns.Item(stencot).AllowDBNull.ToString
-                Dim duytnhat As String = dt.Columns.Item(stencot).Unique.ToString
+                Dim duynhat As String = dt.Columns.Item(stencot).Unique.ToString
                 For i As Integer = 0 To utg.ActiveRow.Band.Columns.Count - 1
                     Dim col As Infragistics.Win.UltraWinGrid.UltraGridColumn = utg.ActiveRow.Band.Columns.Item(i)
                     Dim sActiveCell As String = utg.ActiveRow.Cells(stencot).IsActiveCell.ToString
@@ -936,7 +936,7 @@ Module M_Ultragrid
                                 End If
                                 'khac null
                                 'kiem tra duy nhat
-                                If duytnhat = "True" Then
+                                If duynhat = "True" Then
                                     ' This duplicate scan has no Try here, so an exception from it
                                     ' reaches the caller of the event.
                                     If getKiemTraItemTrongUltragrid(utg, CStr(utg.ActiveRow.Cells(stencot).Value), stencot) Then

@@ -121,7 +121,7 @@ Public Class ObjUtils
     Private ht As Hashtable
     Private dDate As Date
     Private sCell As String
-    Private nVisitblePosition As Integer
+    Private nVisiblePosition As Integer
 
     'objUtils
     Private stxt As UltraTextEditor
@@ -624,7 +624,7 @@ Public Class ObjUtils
         ultragrid.DisplayLayout.Override.FilterOperatorDefaultValue = FilterOperatorDefaultValue.Contains
         ultragrid.DisplayLayout.Override.FilterOperandDropDownItems = FilterOperandDropDownItems.CellValues
     End Sub
-    Public Sub disableAuToFitStyle(ByVal ultragrid As UltraGrid)
+    Public Sub disableAutoFitStyle(ByVal ultragrid As UltraGrid)
         ultragrid.DisplayLayout.AutoFitStyle = AutoFitStyle.None
     End Sub
 
@@ -1066,7 +1066,7 @@ Public Class ObjUtils
         Next
     End Sub
     ''' <summary>
-    ''' Turns off column auto-fit so widths stay as set, the same effect as disableAuToFitStyle.
+    ''' Turns off column auto-fit so widths stay as set, the same effect as disableAutoFitStyle.
     ''' </summary>
     Public Sub setCotTuyChonUltragrid(ByVal utg As UltraGrid)
         utg.DisplayLayout.AutoFitStyle = Infragistics.Win.UltraWinGrid.AutoFitStyle.None
@@ -1114,7 +1114,7 @@ Public Class ObjUtils
     ''' returns Nothing.
     ''' </summary>
     Public Function getCotDauTien(ByVal utg As UltraGrid) As String
-        Dim nVisitblePosition As Integer
+        Dim nVisiblePosition As Integer
         Dim sCell As String = Nothing
         Me.utg = utg
         Dim lstVisiblePosition As New ArrayList
@@ -1126,14 +1126,14 @@ Public Class ObjUtils
         Next
         For i As Integer = 0 To lstVisiblePosition.Count - 1
             If i = 0 Then
-                nVisitblePosition = lstVisiblePosition(i)
+                nVisiblePosition = lstVisiblePosition(i)
             End If
-            If nVisitblePosition > lstVisiblePosition(i) Then
-                nVisitblePosition = lstVisiblePosition(i)
+            If nVisiblePosition > lstVisiblePosition(i) Then
+                nVisiblePosition = lstVisiblePosition(i)
             End If
         Next
         For i As Integer = 0 To utg.DisplayLayout.Bands(0).Columns.Count - 1
-            If utg.DisplayLayout.Bands(0).Columns(i).Header.VisiblePosition = nVisitblePosition Then
+            If utg.DisplayLayout.Bands(0).Columns(i).Header.VisiblePosition = nVisiblePosition Then
                 sCell = utg.DisplayLayout.Bands(0).Columns(i).Key
                 sCellName = sCell
                 Return sCell
@@ -1149,9 +1149,9 @@ Public Class ObjUtils
     Public Function getValueCell(ByVal cellName As String) As String
         Dim sCell As String = Nothing
         If utg.Selected.Cells.Count > 0 Then
-            Dim oCert As Infragistics.Win.UltraWinGrid.UltraGridCell
-            For Each oCert In utg.Selected.Cells
-                sCell = oCert.Row.Cells(cellName).Value
+            Dim oCell As Infragistics.Win.UltraWinGrid.UltraGridCell
+            For Each oCell In utg.Selected.Cells
+                sCell = oCell.Row.Cells(cellName).Value
             Next
         End If
         Return sCell
@@ -1237,7 +1237,7 @@ Public Class ObjUtils
     ''' sCellName unchanged.
     ''' </summary>
     Public Function getCotCuoiCung(ByVal utg As UltraGrid) As String
-        Dim nVisitblePosition As Integer
+        Dim nVisiblePosition As Integer
         Dim sCell As String = Nothing
         Me.utg = utg
         Dim lstVisiblePosition As New ArrayList
@@ -1248,14 +1248,14 @@ Public Class ObjUtils
         Next
         For i As Integer = 0 To lstVisiblePosition.Count - 1
             If i = 0 Then
-                nVisitblePosition = lstVisiblePosition(i)
+                nVisiblePosition = lstVisiblePosition(i)
             End If
-            If nVisitblePosition < lstVisiblePosition(i) Then
-                nVisitblePosition = lstVisiblePosition(i)
+            If nVisiblePosition < lstVisiblePosition(i) Then
+                nVisiblePosition = lstVisiblePosition(i)
             End If
         Next
         For i As Integer = 0 To utg.DisplayLayout.Bands(0).Columns.Count - 1
-            If utg.DisplayLayout.Bands(0).Columns(i).Header.VisiblePosition = nVisitblePosition Then
+            If utg.DisplayLayout.Bands(0).Columns(i).Header.VisiblePosition = nVisiblePosition Then
                 sCell = utg.DisplayLayout.Bands(0).Columns(i).Key
                 Return sCell
             End If
@@ -1552,9 +1552,9 @@ Public Class ObjUtils
     ''' </summary>
     Private Sub setFormatUltraGrid(ByVal utg As UltraGrid)
         For i As Integer = 0 To utg.Rows.Band.Columns.Count - 1
-            Dim sHeader As String
-            sHeader = utg.Rows.Band.Columns(i).DataType.ToString
-            If sHeader = "System.DateTime" Or sHeader = "System.Double" Or sHeader = "System.Decimal" Or sHeader = "System.Int16" Or sHeader = "System.Int32" Or sHeader = "System.Int64" Then
+            Dim sDataType As String
+            sDataType = utg.Rows.Band.Columns(i).DataType.ToString
+            If sDataType = "System.DateTime" Or sDataType = "System.Double" Or sDataType = "System.Decimal" Or sDataType = "System.Int16" Or sDataType = "System.Int32" Or sDataType = "System.Int64" Then
                 utg.Rows.Band.Columns(i).CellAppearance.TextHAlign = Infragistics.Win.HAlign.Right
             End If
         Next
@@ -1562,9 +1562,9 @@ Public Class ObjUtils
 
     Private Sub setFormatUltraGrid(ByVal udd As UltraDropDown)
         For i As Integer = 0 To udd.Rows.Band.Columns.Count - 1
-            Dim sHeader As String
-            sHeader = udd.Rows.Band.Columns(i).DataType.ToString
-            If sHeader = "System.DateTime" Or sHeader = "System.Double" Or sHeader = "System.Decimal" Or sHeader = "System.Int16" Or sHeader = "System.Int32" Or sHeader = "System.Int64" Then
+            Dim sDataType As String
+            sDataType = udd.Rows.Band.Columns(i).DataType.ToString
+            If sDataType = "System.DateTime" Or sDataType = "System.Double" Or sDataType = "System.Decimal" Or sDataType = "System.Int16" Or sDataType = "System.Int32" Or sDataType = "System.Int64" Then
                 udd.Rows.Band.Columns(i).CellAppearance.TextHAlign = Infragistics.Win.HAlign.Right
             End If
         Next
