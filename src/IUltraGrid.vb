@@ -710,12 +710,11 @@ Partial Public Class IUltraGrid
 
         For j = 0 To utg.DisplayLayout.Bands(0).Columns.Count - 1
             If utg.DisplayLayout.Bands(0).Columns(j).Header.VisiblePosition = cellActive Then
-                getCotDauTien = utg.DisplayLayout.Bands(0).Columns(j).Key
-                Return getCotDauTien
+                Return utg.DisplayLayout.Bands(0).Columns(j).Key
 
             End If
         Next
-        Return getCotDauTien
+        Return Nothing
 
     End Function
 
@@ -1130,8 +1129,7 @@ Partial Public Class IUltraGrid
     ''' <param name="mảng_chứa_các_cột_cần_bắt_lỗi_kiểu_String">Mảng chứa tên các cột cần báo lỗi</param>
     ''' <remarks></remarks>
     Public Sub setCotBatLoi(ByVal mảng_chứa_các_cột_cần_bắt_lỗi_kiểu_String As Array)
-        Dim arrayList As New ArrayList(mảng_chứa_các_cột_cần_bắt_lỗi_kiểu_String)
-        InitializeRowlstLoi = arrayList
+        InitializeRowlstLoi = New ArrayList(mảng_chứa_các_cột_cần_bắt_lỗi_kiểu_String)
     End Sub
     ''' <summary>
     ''' dùng để bắt (từng or nhiều) cột dữ liệu kiểu String (Truyền vào dạng từng ô )
@@ -1371,12 +1369,12 @@ Partial Public Class IUltraGrid
 
         Dim i As Integer
         For i = 0 To Me.Rows.Band.Columns.Count - 1
-            If Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.DateTime" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Double" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Decimal" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Int16" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Int32" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Int64" Then
+            If Me.Rows.Band.Columns(i).DataType.FullName = "System.DateTime" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Double" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Decimal" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Int16" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Int32" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Int64" Then
                 Try
                     Me.Rows.Band.Columns(i).FilterOperatorDefaultValue = FilterOperatorDefaultValue.Equals
 
@@ -1423,12 +1421,12 @@ Partial Public Class IUltraGrid
 
         Dim i, j As Integer
         For i = 0 To Me.Rows.Band.Columns.Count - 1
-            If Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.DateTime" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Double" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Decimal" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Int16" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Int32" Or _
-                Me.Rows.Band.Columns(i).DataType.FullName.ToString = "System.Int64" Then
+            If Me.Rows.Band.Columns(i).DataType.FullName = "System.DateTime" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Double" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Decimal" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Int16" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Int32" Or _
+                Me.Rows.Band.Columns(i).DataType.FullName = "System.Int64" Then
                 Try
                     Me.Rows.Band.Columns(i).FilterOperatorDefaultValue = FilterOperatorDefaultValue.Equals
 
@@ -1550,7 +1548,7 @@ Partial Public Class IUltraGrid
                         ' with Up or Down leaves the list as it is.
                         If ugrid.ActiveRow.Cells(sCell).IsActiveCell And KeyDownFlag = True Then
                             Dim udd1 As UltraDropDown = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, UltraDropDown)
-                            setUltraDropDownTimKiemNhanh(dt_Input, udd1, ugrid.ActiveRow.Cells(sCell).Text.Trim.ToString)
+                            setUltraDropDownTimKiemNhanh(dt_Input, udd1, ugrid.ActiveRow.Cells(sCell).Text.Trim)
                         End If
                     End If
                 End If
@@ -2371,7 +2369,7 @@ Partial Public Class IUltraGrid
 
                         If ugrid.ActiveRow.Cells(sCell).IsActiveCell And KeyDownFlag = True Then
                             Dim udd1 As UltraDropDown = CType(CType(obj.getListObject.Item(i), ObjUtils).getObject, UltraDropDown)
-                            setUltraDropDownTimKiemNhanh(dt_Input, udd1, ugrid.ActiveRow.Cells(sCell).Text.Trim.ToString)
+                            setUltraDropDownTimKiemNhanh(dt_Input, udd1, ugrid.ActiveRow.Cells(sCell).Text.Trim)
                         End If
                     End If
                 End If

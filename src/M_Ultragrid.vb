@@ -102,8 +102,7 @@ Module M_Ultragrid
                         ' The editor is read from the ultragrid argument while cell comes from
                         ' sender. Both must be the same grid for the selection to apply to the
                         ' cell just entered.
-                        Dim success As Boolean = editor.SupportsSelectableText
-                        If success Then
+                        If editor.SupportsSelectableText Then
                             editor.SelectionStart = 0
                             editor.SelectionLength = editor.TextLength
 
@@ -156,7 +155,6 @@ Module M_Ultragrid
     ''' Same Enter handling as the overload above; any other key also has Handled cleared.
     ''' </summary>
     Public Function getGridKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs, ByVal ultrawingrid As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal utg As Infragistics.Win.UltraWinGrid.UltraGrid, ByVal sCell As String) As Boolean
-        Dim obj As New ObjUtils
 
         If e.KeyCode = Keys.Enter Then
             Try
@@ -556,7 +554,7 @@ Module M_Ultragrid
                     If utg.ActiveRow.Cells(cell).IsActiveCell And flagKeyDown = True Then
                         Dim udd As Infragistics.Win.UltraWinGrid.UltraDropDown = CType(obj.getListObject.Item(index), ObjUtils).getObject
                         utg.DisplayLayout.Bands(0).Columns(cell).AutoCompleteMode = Infragistics.Win.AutoCompleteMode.None
-                        setUltraDropDownTimKiemNhanh(dt, udd, utg.ActiveRow.Cells(cell).Text.Trim.ToString)
+                        setUltraDropDownTimKiemNhanh(dt, udd, utg.ActiveRow.Cells(cell).Text.Trim)
                     End If
                 End If
             End If

@@ -13,44 +13,39 @@ Module M_Utils
 
     Public Function getNgayCuoiThang(ByVal ngay As Date) As Date
         ' The result is midnight of the last day, with no time part.
-        Dim d As New Date(ngay.Year, ngay.Month, DateTime.DaysInMonth(ngay.Year, ngay.Month))
-        Return d
+        Return New Date(ngay.Year, ngay.Month, DateTime.DaysInMonth(ngay.Year, ngay.Month))
     End Function
 
     Public Function getNgayDauThang(ByVal ngay As Date) As Date
-        Dim d As New Date(ngay.Year, ngay.Month, 1)
-        Return d
+        Return New Date(ngay.Year, ngay.Month, 1)
     End Function
 
     Public Function getRecycleId(ByVal ngay As Date) As String
         ' Period code yyyyMM. For example, year 2024 and month 3 give "202403".
-        Return ngay.Year.ToString + Format(ngay.Month, "00").ToString
+        Return ngay.Year.ToString + Format(ngay.Month, "00")
     End Function
 
     Public Function getNgayTruoc(ByVal ngay As Date) As Date
         Dim d As Date = DateAdd(DateInterval.Day, -1, ngay)
         ' Rebuilding from year, month and day drops the time part, so the result is always
         ' midnight of the previous day.
-        Dim t As New Date(d.Year, d.Month, d.Day)
-        Return t
+        Return New Date(d.Year, d.Month, d.Day)
     End Function
     Public Function getNgayDauThang_ThangTruoc(ByVal ngay As Date) As Date
         ' AddMonths clamps the day, so the 31st can become the 28th or 29th. Only the month and
         ' year are used afterwards, so this does not change the result.
-        Dim tgian As Date = ngay.AddMonths(-1)
-        Return getNgayDauThang(tgian)
+        Return getNgayDauThang(ngay.AddMonths(-1))
     End Function
     Public Function getNgayCuoiThang_ThangTruoc(ByVal ngay As Date) As Date
-        Dim tgian As Date = ngay.AddMonths(-1)
-        Return getNgayCuoiThang(tgian)
+        Return getNgayCuoiThang(ngay.AddMonths(-1))
     End Function
     Public Function getPreRecycleId(ByVal ngay As Date) As String
         ' January rolls back to December of the previous year. For example, "202401" becomes
         ' "202312".
         If ngay.Month = 1 Then
-            Return (ngay.Year - 1).ToString + Format(12, "00").ToString
+            Return (ngay.Year - 1).ToString + Format(12, "00")
         Else
-            Return ngay.Year.ToString + Format(ngay.Month - 1, "00").ToString
+            Return ngay.Year.ToString + Format(ngay.Month - 1, "00")
         End If
     End Function
 #End Region
@@ -248,8 +243,7 @@ Module M_Utils
             For i = 1 To 17
                 ' Only the precomposed characters in the table are replaced. All other characters
                 ' pass through unchanged.
-                Dim str As String = CHUOICODAU1.Replace(UNICODE2(j, i), UNICODE2(j, 0))
-                CHUOICODAU1 = str
+                CHUOICODAU1 = CHUOICODAU1.Replace(UNICODE2(j, i), UNICODE2(j, 0))
             Next
         Next
         Return CHUOICODAU1

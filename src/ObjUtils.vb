@@ -567,7 +567,7 @@ Public Class ObjUtils
         ultragrid.DisplayLayout.Override.FilterOperandDropDownItems = FilterOperandDropDownItems.CellValues
         ultragrid.DisplayLayout.Override.FilterEvaluationTrigger = FilterEvaluationTrigger.OnCellValueChange
         For i As Integer = 0 To ultragrid.Rows.Band.Columns.Count - 1
-            If (ultragrid.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.DateTime" Or ultragrid.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Double" Or ultragrid.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Decimal" Or ultragrid.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Int16" Or ultragrid.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Int32" Or ultragrid.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Int64") Then
+            If (ultragrid.Rows.Band.Columns(i).DataType.FullName = "System.DateTime" Or ultragrid.Rows.Band.Columns(i).DataType.FullName = "System.Double" Or ultragrid.Rows.Band.Columns(i).DataType.FullName = "System.Decimal" Or ultragrid.Rows.Band.Columns(i).DataType.FullName = "System.Int16" Or ultragrid.Rows.Band.Columns(i).DataType.FullName = "System.Int32" Or ultragrid.Rows.Band.Columns(i).DataType.FullName = "System.Int64") Then
                 Try
                     ultragrid.Rows.Band.Columns(i).FilterOperatorDefaultValue = FilterOperatorDefaultValue.Equals
                 Catch ex As Exception
@@ -589,7 +589,7 @@ Public Class ObjUtils
         utg.DisplayLayout.Override.FilterEvaluationTrigger = FilterEvaluationTrigger.OnCellValueChange
         For i As Integer = 0 To utg.Rows.Band.Columns.Count - 1
             Dim sHeader As String
-            If (utg.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.DateTime" Or utg.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Double" Or utg.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Decimal" Or utg.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Int16" Or utg.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Int32" Or utg.Rows.Band.Columns(i).DataType.FullName.ToString() = "System.Int64") Then
+            If (utg.Rows.Band.Columns(i).DataType.FullName = "System.DateTime" Or utg.Rows.Band.Columns(i).DataType.FullName = "System.Double" Or utg.Rows.Band.Columns(i).DataType.FullName = "System.Decimal" Or utg.Rows.Band.Columns(i).DataType.FullName = "System.Int16" Or utg.Rows.Band.Columns(i).DataType.FullName = "System.Int32" Or utg.Rows.Band.Columns(i).DataType.FullName = "System.Int64") Then
                 Try
                     utg.Rows.Band.Columns(i).FilterOperatorDefaultValue = FilterOperatorDefaultValue.Equals
                     utg.Rows.Band.Columns(i).FilterOperandStyle = FilterOperandStyle.Combo
@@ -1166,17 +1166,13 @@ Public Class ObjUtils
         Dim tp As System.Type = aCell.Value.GetType()
         Dim CellText As String = Nothing
         If tp.Equals(GetType(Integer)) Then
-            Dim value As Integer = CType(aCell.Value, Integer)
-            CellText = value.ToString()
+            CellText = CType(aCell.Value, Integer).ToString()
         ElseIf tp.Equals(GetType(NumericType)) Then
-            Dim value As String = CType(aCell.Value, String)
-            CellText = value.ToString()
+            CellText = CType(aCell.Value, String)
         ElseIf tp.Equals(GetType(String)) Then
-            Dim value As String = CType(aCell.Value, String)
-            CellText = value.ToString()
+            CellText = CType(aCell.Value, String)
         ElseIf tp.Equals(GetType(Date)) Then
-            Dim value As Date = CType(aCell.Value, Date)
-            CellText = value.ToString()
+            CellText = CType(aCell.Value, Date).ToString()
         Else
         End If
         Return CellText
