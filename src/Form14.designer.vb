@@ -27,7 +27,7 @@ Partial Class Form14
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form14))
         Dim tbl_testBand As Infragistics.Win.UltraWinGrid.UltraGridBand = New Infragistics.Win.UltraWinGrid.UltraGridBand("tbl_test", -1)
         Dim tbl_thuBand As Infragistics.Win.UltraWinGrid.UltraGridBand = New Infragistics.Win.UltraWinGrid.UltraGridBand("tbl_thu", -1)
-        Dim tbl_thuColumn As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ma", -1, "Tbl_thuIUltraDropDown")
+        Dim maColumn As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ma", -1, "Tbl_thuIUltraDropDown")
         Dim tenColumn1 As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ten")
         Dim ngayColumn As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ngay")
         Dim ghichuColumn As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ghichu")
@@ -143,7 +143,7 @@ Partial Class Form14
         'Tbl_testIUltraGrid
         '
         Me.Tbl_testIUltraGrid.DataSource = Me.Tbl_testBindingSource
-        tbl_thuColumn.Header.VisiblePosition = 0
+        maColumn.Header.VisiblePosition = 0
         tenColumn1.Header.VisiblePosition = 1
         ngayColumn.Header.VisiblePosition = 2
         ghichuColumn.Header.VisiblePosition = 3
@@ -152,7 +152,7 @@ Partial Class Form14
         thaotacColumn.Header.VisiblePosition = 6
         thoigianColumn.Header.VisiblePosition = 7
         chinhanhColumn.Header.VisiblePosition = 8
-        tbl_testBand.Columns.AddRange(New Object() {tbl_thuColumn, tenColumn1, ngayColumn, ghichuColumn, idColumn, nguoidungColumn, thaotacColumn, thoigianColumn, chinhanhColumn})
+        tbl_testBand.Columns.AddRange(New Object() {maColumn, tenColumn1, ngayColumn, ghichuColumn, idColumn, nguoidungColumn, thaotacColumn, thoigianColumn, chinhanhColumn})
         Me.Tbl_testIUltraGrid.DisplayLayout.BandsSerializer.Add(tbl_testBand)
         Me.Tbl_testIUltraGrid.Location = New System.Drawing.Point(31, 88)
         Me.Tbl_testIUltraGrid.Name = "Tbl_testIUltraGrid"

@@ -9,9 +9,9 @@ Public Class Form14
         Me.Tbl_thuTableAdapter.Fill(Me.Test4DataSet.tbl_thu)
         Me.Tbl_testTableAdapter.Fill(Me.Test4DataSet.tbl_test)
         Tbl_testIUltraGrid.setDoiTuongXuLyDuLieu(Me.Test4DataSet.tbl_test, Me.Tbl_testBindingSource, Me.Tbl_testTableAdapter, Test4DataSet)
-        Dim Hashtable As New Collections.Hashtable
-        Hashtable.Add("ten", "ten") 'value , name_column trong dataset(ten nao cung duoc)
-        Tbl_testIUltraGrid.setThemIUltraDropDown(Tbl_thuIUltraDropDown, Me.Test4DataSet.tbl_thu, Hashtable)
+        Dim ht As New Hashtable
+        ht.Add("ten", "ten") 'value , name_column trong dataset(ten nao cung duoc)
+        Tbl_testIUltraGrid.setThemIUltraDropDown(Tbl_thuIUltraDropDown, Me.Test4DataSet.tbl_thu, ht)
         Tbl_testIUltraGrid.setGiaoDienTuDong()
         Tbl_thuIUltraDropDown.setGiaoDien()
     End Sub

@@ -27,7 +27,7 @@ Partial Class Form25
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form25))
         Dim UltraGridBand1 As Infragistics.Win.UltraWinGrid.UltraGridBand = New Infragistics.Win.UltraWinGrid.UltraGridBand("tbl_thu", -1)
         Dim ma_thu As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ma")
-        Dim ten As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ten")
+        Dim ten_thu As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ten")
         Dim ghichu_thu As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("ghichu")
         Dim id_thu As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("id")
         Dim UltraGridBand2 As Infragistics.Win.UltraWinGrid.UltraGridBand = New Infragistics.Win.UltraWinGrid.UltraGridBand("tbl_test", -1)
@@ -215,10 +215,10 @@ Partial Class Form25
         '
         Me.DmkhachhangIUltraGrid.DataSource = Me.Tbl_thuBindingSource
         ma_thu.Header.VisiblePosition = 0
-        ten.Header.VisiblePosition = 1
+        ten_thu.Header.VisiblePosition = 1
         ghichu_thu.Header.VisiblePosition = 2
         id_thu.Header.VisiblePosition = 3
-        UltraGridBand1.Columns.AddRange(New Object() {ma_thu, ten, ghichu_thu, id_thu})
+        UltraGridBand1.Columns.AddRange(New Object() {ma_thu, ten_thu, ghichu_thu, id_thu})
         Me.DmkhachhangIUltraGrid.DisplayLayout.BandsSerializer.Add(UltraGridBand1)
         Me.DmkhachhangIUltraGrid.Location = New System.Drawing.Point(12, 169)
         Me.DmkhachhangIUltraGrid.Name = "DmkhachhangIUltraGrid"

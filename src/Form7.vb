@@ -19,12 +19,12 @@ Public Class Form7
         Me.Tbl_testIUltraGrid.setDoiTuongXuLyDuLieu(Me.Test4DataSet.tbl_test, Me.Tbl_testBindingSource, Me.Tbl_testTableAdapter, Me.Test4DataSet)
         Me.Tbl_testIUltraGrid.setGiaoDienVua()
 
-        Dim ds As New Hashtable
-        ds.Add("ma", "ma")
-        ds.Add("ten", "ten")
+        Dim ht As New Hashtable
+        ht.Add("ma", "ma")
+        ht.Add("ten", "ten")
 
         Me.Tbl_thuIUltraDropDown.setGiaoDien()
-        Me.Tbl_testIUltraGrid.setThemIUltraDropDown(Me.Tbl_thuIUltraDropDown, Me.Test4DataSet.tbl_thu, ds)
+        Me.Tbl_testIUltraGrid.setThemIUltraDropDown(Me.Tbl_thuIUltraDropDown, Me.Test4DataSet.tbl_thu, ht)
 
         Me.Tbl_testIUltraGrid.setChoPhepThemDong()
         Me.Tbl_testIUltraGrid.setCapNhatDuLieuTucThoi()
@@ -39,7 +39,7 @@ Public Class Form7
         Me.Tbl_testIUltraGrid1.setGiaoDienVua()
         Me.Tbl_testIUltraGrid1.setChoPhepLuuXongKhongThemDong()
         Me.Tbl_testIUltraGrid1.setChoPhepMenuStrip()
-        Me.Tbl_testIUltraGrid1.setThemIUltraDropDown(Me.Tbl_thuIUltraDropDown, Me.Test4DataSet.tbl_thu, ds)
+        Me.Tbl_testIUltraGrid1.setThemIUltraDropDown(Me.Tbl_thuIUltraDropDown, Me.Test4DataSet.tbl_thu, ht)
         Me.Tbl_testIUltraGrid1.setUltraComboEditor(Me.UltraComboEditor1)
 
 

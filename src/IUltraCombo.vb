@@ -52,10 +52,10 @@ Public Class IUltraCombo
         ' Type names are compared as strings. Only these six types are right-aligned; Single, Byte
         ' and other types keep the default alignment.
         For i As Integer = 0 To cbo.Rows.Band.Columns.Count - 1
-            Dim il As String = cbo.Rows.Band.Columns(i).DataType.ToString
-            If il = "System.DateTime" Or il = "System.Double" _
-            Or il = "System.Decimal" Or il = "System.Int16" _
-            Or il = "System.Int32" Or il = "System.Int64" Then
+            Dim sDataType As String = cbo.Rows.Band.Columns(i).DataType.ToString
+            If sDataType = "System.DateTime" Or sDataType = "System.Double" _
+            Or sDataType = "System.Decimal" Or sDataType = "System.Int16" _
+            Or sDataType = "System.Int32" Or sDataType = "System.Int64" Then
                 cbo.Rows.Band.Columns(i).CellAppearance.TextHAlign = Infragistics.Win.HAlign.Right
 
             End If

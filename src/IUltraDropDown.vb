@@ -43,10 +43,10 @@ Public Class IUltraDropDown
     ''' </summary>
     Private Sub setFormatUltraGrid(ByVal udd As Infragistics.Win.UltraWinGrid.UltraDropDown)
         For i As Integer = 0 To udd.Rows.Band.Columns.Count - 1
-            Dim il As String = udd.Rows.Band.Columns(i).DataType.ToString
-            If il = "System.DateTime" Or il = "System.Double" _
-            Or il = "System.Decimal" Or il = "System.Int16" _
-            Or il = "System.Int32" Or il = "System.Int64" Then
+            Dim sDataType As String = udd.Rows.Band.Columns(i).DataType.ToString
+            If sDataType = "System.DateTime" Or sDataType = "System.Double" _
+            Or sDataType = "System.Decimal" Or sDataType = "System.Int16" _
+            Or sDataType = "System.Int32" Or sDataType = "System.Int64" Then
                 udd.Rows.Band.Columns(i).CellAppearance.TextHAlign = Infragistics.Win.HAlign.Right
 
             End If

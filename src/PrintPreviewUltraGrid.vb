@@ -4,8 +4,7 @@ Public Class PrintPreviewUltraGrid
     Private grid As IUltraGrid
 
     Private Sub PrintPreviewUltraGrid_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' The grid passed in must be an UltraGrid, or this cast throws.
-        UltraGridPrintDocument1.Grid = CType(grid, Infragistics.Win.UltraWinGrid.UltraGrid)
+        UltraGridPrintDocument1.Grid = grid
         UltraPrintPreviewDialog1.ShowDialog()
     End Sub
 
